@@ -1,0 +1,3 @@
+Public Class Form22
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Form23
+    Inherits Form
+End Class

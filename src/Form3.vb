@@ -1,0 +1,3 @@
+Public Class Form3
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Form35
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Form36
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Form37
+    Inherits Form
+End Class

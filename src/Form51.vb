@@ -1,0 +1,3 @@
+Public Class Form51
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Form61
+    Inherits Form
+End Class

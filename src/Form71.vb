@@ -1,0 +1,3 @@
+Public Class Form71
+    Inherits Form
+End Class

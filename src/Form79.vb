@@ -1,0 +1,3 @@
+Public Class Form79
+    Inherits Form
+End Class

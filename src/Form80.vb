@@ -1,0 +1,4 @@
+Public Class Form80
+    Inherits Form
+    Public mon(10), keta(10) As Integer
+End Class

@@ -1,0 +1,3 @@
+Public Class Form86
+    Inherits Form
+End Class
