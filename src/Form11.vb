@@ -639,6 +639,7 @@ Public Class Form11
                 Next n
             Next test
             shokihandan2 = True
+            If shokihandan3 Then Exit Sub
             ReDim tlabel(testlabel.Length - 1)
             tlabel(0) = New Label
             For test As Integer = 1 To tlabel.Length - 1
@@ -715,7 +716,7 @@ Public Class Form11
         Dim mx, mn, hani, gokei, datot, total As Integer
         Dim hyou, hyoka, hyouk As Single
         Dim s1, s2, s3 As String
-        mx = jha.Max
+        mx = jha(testlabel.Length - 1)
         ' The smallest score is the first one with a nonzero count. Scores run 0..10, so this loop
         ' always finds one when at least one student exists.
         For i = 0 To 10
@@ -881,7 +882,7 @@ Public Class Form11
         Dim haisen As Integer
         ' num is 0 after syoki and 10..40 only after Button1 has accepted an entry, so this
         ' rejects printing when no problem is shown.
-        If num < 10 Or 41 < num Then
+        If num < 10 Or 40 < num Then
             MessageBox.Show("問題が表示されていません。")
             Exit Sub
         End If
@@ -1038,7 +1039,7 @@ Public Class Form11
         Dim gokei As Integer
         Dim total As Integer
         Dim hyou, hyoka, hyouk As Single
-        mx = jha.Max
+        mx = jha(testlabel.Length - 1)
         For i As Integer = 0 To 10
             If ha(i) > 0 Then
                 mn = i

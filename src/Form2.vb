@@ -1,3 +1,2 @@
 Public Class Form2
-    Inherits Form
 End Class
