@@ -629,6 +629,7 @@ Public Class Form31
             End Select
             taitol = "ソフトボール投げ"
             num = 100
+            nums = "100"
             tani = "m"
         End If
         For t = 1 To num
@@ -1294,9 +1295,9 @@ Public Class Form31
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         g.FillRectangle(Brushes.White, 0, 0, 1300, 1935)
         Dosuall(8, 2, True, True)
-        Form93.Close()
-        Form93.Show()
-        Form93.PictureBox1.Image = img
+        Form94.Close()
+        Form94.Show()
+        Form94.PictureBox1.Image = img
     End Sub
     ''' <summary>
     ''' Answer sheets always fill the whole table and go to Form94; problem sheets go to Form93.

@@ -1,3 +1,2 @@
 Public Class Form37
-    Inherits Form
 End Class
