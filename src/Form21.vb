@@ -495,7 +495,7 @@ Public Class Form21
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        For i = 6 To 11
+        For i = 5 To 11
             Controls("Button" & i).Show()
         Next
         PictureBox1.BackColor = Color.Honeydew
@@ -572,6 +572,7 @@ Public Class Form21
             End Select
             taitol = "ソフトボール投げ"
             num = 100
+            nums = num.ToString
             tani = "m"
         End If
 

@@ -1,3 +1,2 @@
 Public Class Form3
-    Inherits Form
 End Class
