@@ -1795,6 +1795,26 @@ Public Class Form41
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
         ' リセット
         Dim tj As Integer
+        For tj = 0 To 10
+            Me.Controls.Remove(alabel(tj))
+            Me.Controls.Remove(blabel(tj))
+        Next
+        For tj = 0 To num
+            Me.Controls.Remove(clabel(tj))
+            Me.Controls.Remove(testlabel(tj))
+        Next
+        For tj = 0 To ak1 + 1
+            Me.Controls.Remove(kai3label(tj))
+            Me.Controls.Remove(k3label(tj))
+            Me.Controls.Remove(d3label(tj))
+            Me.Controls.Remove(aud2label(tj))
+            Me.Controls.Remove(aulabel(tj))
+            Me.Controls.Remove(aud3label(tj))
+        Next
+        For tj = 1 To 3
+            Controls("Label" & tj).Text = ""
+        Next
+        ReDim da(105)
         Button1.Show()
         For tj = 2 To 15
             Me.Controls("Button" & CStr(tj)).Hide()

@@ -145,6 +145,7 @@ Public Class Form43
             kd3label(i).Name = i.ToString
             ' Counts come from Form41.adak by class index, with class 1 in row 1.
             kd3label(i).Text = adak(i).ToString
+            k2 = k2 + adak(i)
             kd3label(i).Size = New Size(40, 20)
             kd3label(i).Font = New Font("ＭＳ　ゴシック", 10)
             kd3label(i).TextAlign = ContentAlignment.BottomRight

@@ -1,3 +1,3 @@
 Public Class Form45
-    Inherits Form
+
 End Class

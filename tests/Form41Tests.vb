@@ -1,0 +1,166 @@
+Public Class Form41Tests
+    Private Const Aug As String = "data/2021/tokyo202108.txt"
+    Private Const Apr As String = "data/2021/tokyo202104.txt"
+
+    ' Close then Show as the program does, then データ呼込 with the file given in its dialog.
+    Private Shared Function Yobi(file As String) As 資料整理新.Form41
+        資料整理新.My.MyProject.Forms.Form41.Close()
+        Dim f = 資料整理新.My.MyProject.Forms.Form41
+        f.Show()
+        Dialogs.Answer(file)
+        f.Button1.PerformClick()
+        Return f
+    End Function
+
+    Private Shared Function Readings(file As String) As Single()
+        Dim dat = IO.File.ReadAllText(file).Split(","c)
+        Return dat.Skip(6).Take(CInt(dat(5))).Select(Function(x) Single.Parse(x)).ToArray()
+    End Function
+
+    ' A column of the table (some of them are private to Form41).
+    Private Shared Function Cells(f As 資料整理新.Form41, name As String) As Label()
+        Return CType(f.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(f), Label())
+    End Function
+
+    <Fact>
+    Public Sub DataYobiShowsTheMonthAndItsTable()
+        Dim f = Yobi(Apr)
+        Dim v = Readings(Apr)
+        Assert.Equal(30, f.num)
+        Assert.Equal(v.Max, f.kmax)
+        Assert.Contains("最大値は" & v.Max & "℃，最小値は" & v.Min & "℃", f.Label2.Text)
+        Assert.Equal(v.Select(Function(x) x.ToString("0.0")), f.testlabel.Skip(1).Select(Function(l) l.Text))
+        ' Classes 2 wide from the minimum less 2, rounded.
+        Dim start = CInt(v.Min - 2)
+        For i = 1 To f.ak1
+            Dim lo = start + 2 * (i - 1)
+            Assert.Equal(v.Count(Function(x) x >= lo And x < lo + 2).ToString, f.d3label(i).Text)
+        Next
+        Assert.Equal("30", f.d3label(f.ak1 + 1).Text)
+        Assert.Equal("30", Cells(f, "aulabel")(f.ak1).Text)
+        Assert.False(f.Button1.Visible)
+        Assert.True(f.Button2.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub DataYobiOfABadFileShowsTheMessage()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "form41bad.txt")
+        IO.File.WriteAllText(file, "東京,平均気温,℃,2021,4,30,12.5,13.0,")
+        Dialogs.Texts.Clear()
+        資料整理新.My.MyProject.Forms.Form41.Close()
+        Dim f = 資料整理新.My.MyProject.Forms.Form41
+        f.Show()
+        Dialogs.Answer(file, Nothing, 2)
+        f.Button1.PerformClick()
+        Assert.StartsWith("呼込できませんでした。:", Dialogs.Texts.Single())
+        Assert.True(f.Button1.Visible)
+        Assert.False(f.Button2.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ToukeiShowsSortedDataTableWithTotalAndHistogram()
+        Dim f = Yobi(Apr)
+        f.Button2.PerformClick()
+        Dim forms = 資料整理新.My.MyProject.Forms
+        Dim v = Readings(Apr).OrderBy(Function(x) x).ToArray()
+        Assert.Equal(v.Select(Function(x) x.ToString("0.0")), forms.Form42.sdlabel.Skip(1).Select(Function(l) l.Text))
+        Dim kd = forms.Form43.kd3label
+        Assert.Equal("合　　計", forms.Form43.kailabel.Last().Text)
+        Assert.Equal("30", kd.Last().Text)
+        Assert.Equal(30, kd.Skip(1).Take(kd.Length - 2).Sum(Function(l) CInt(l.Text)))
+        Assert.NotNull(forms.Form44.PictureBox1.Image)
+        Assert.True(f.Button8.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ColumnTogglesAndZenHyouji()
+        Dim f = Yobi(Apr)
+        f.Button2.PerformClick()
+        Dim cols = {"k3label", "d3label", "aud2label", "aulabel", "aud3label"}
+        Dim buttons = {f.Button3, f.Button4, f.Button5, f.Button6, f.Button7}
+        For i = 0 To 4
+            buttons(i).PerformClick()
+            Assert.Equal(Color.Black, Cells(f, cols(i))(1).ForeColor)
+            buttons(i).PerformClick()
+            Assert.Equal(Color.White, Cells(f, cols(i))(1).ForeColor)
+        Next
+        f.Button8.PerformClick()
+        Assert.Equal("全消去", f.Button8.Text)
+        Assert.All(cols, Sub(c) Assert.Equal(Color.Black, Cells(f, c)(f.ak1).ForeColor))
+        f.Button8.PerformClick()
+        Assert.All(cols, Sub(c) Assert.Equal(Color.White, Cells(f, c)(f.ak1).ForeColor))
+    End Sub
+
+    <Fact>
+    Public Sub MondaiSyoukyoHidesAndShowsTheQuestions()
+        Dim f = Yobi(Apr)
+        f.Button10.PerformClick()
+        Assert.False(f.Label4.Visible Or f.Label11.Visible)
+        Assert.Equal("問題表示", f.Button10.Text)
+        f.Button10.PerformClick()
+        Assert.True(f.Label4.Visible And f.Label11.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub KakkoSyoukyoHidesAndShowsTheHints()
+        Dim f = Yobi(Apr)
+        f.Button11.PerformClick()
+        Assert.False(f.Label12.Visible Or f.Label19.Visible)
+        Assert.Equal("括弧表示", f.Button11.Text)
+        f.Button11.PerformClick()
+        Assert.True(f.Label12.Visible And f.Label19.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub KaitouShowsTableAndDirectValues()
+        Dim f = Yobi(Apr)
+        f.Button12.PerformClick()
+        Dim v = Readings(Apr).OrderBy(Function(x) x).ToArray()
+        Dim counts = f.d3label.Skip(1).Take(f.ak1).Select(Function(l) CInt(l.Text)).ToArray()
+        Dim kv = f.k3label.Skip(1).Take(f.ak1).Select(Function(l) CInt(l.Text)).ToArray()
+        Assert.EndsWith("(資料直接　" & Math.Round(v.Max - v.Min, 1) & ")", f.Label12.Text)
+        Assert.Equal(kv(Array.IndexOf(counts, counts.Max)).ToString, f.Label13.Text)
+        Dim tableMean = CInt(Enumerable.Range(0, f.ak1).Sum(Function(i) kv(i) * counts(i) * 10) / 30) / 10
+        Assert.Equal(tableMean & "    (資料直接　" & CInt(v.Sum(Function(x) CInt(x * 10)) / 30) / 10 & ")", f.Label14.Text)
+        Assert.EndsWith("(資料直接　" & (v(14) + v(15)) / 2 & ")", f.Label15.Text)
+    End Sub
+
+    <Fact>
+    Public Sub InsatuOpensTheQuestionAndAnswerSheets()
+        Dim f = Yobi(Apr)
+        Dim forms = 資料整理新.My.MyProject.Forms
+        f.Button14.PerformClick()
+        Assert.True(forms.Form93.Visible)
+        Assert.Equal(New Size(1300, 1935), forms.Form93.PictureBox1.Image.Size)
+        f.Button15.PerformClick()
+        Assert.True(forms.Form94.Visible)
+        Assert.Equal(New Size(1300, 1935), forms.Form94.PictureBox1.Image.Size)
+    End Sub
+
+    <Fact>
+    Public Sub KotobaNoSetumeiOpensForm45()
+        Dim f = Yobi(Apr)
+        f.Button13.PerformClick()
+        Dim t = 資料整理新.My.MyProject.Forms.Form45.Label1.Text
+        Assert.True(資料整理新.My.MyProject.Forms.Form45.Visible)
+        Assert.All({"範囲", "最頻値", "平均値", "中央値", "第1四分位数", "第3四分位数", "四分位範囲", "階級値"}, Sub(w) Assert.Contains(w, t))
+    End Sub
+
+    <Fact>
+    Public Sub ResetClearsTheLongerMonthBeforeTheNext()
+        資料整理新.My.MyProject.Forms.Form41.Close()
+        Dim f = 資料整理新.My.MyProject.Forms.Form41
+        f.Show()
+        Dim before = f.Controls.Count
+        Dialogs.Answer(Aug)
+        f.Button1.PerformClick()
+        f.Button16.PerformClick()
+        Assert.Equal(before, f.Controls.Count)
+        Assert.Equal("", f.Label1.Text)
+        Assert.True(f.Button1.Visible)
+        Assert.False(f.Button2.Visible)
+        Dialogs.Answer(Apr)
+        f.Button1.PerformClick()
+        Assert.Equal(Readings(Apr).Max, f.kmax)
+    End Sub
+End Class
