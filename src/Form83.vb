@@ -68,7 +68,7 @@ Public Class Form83
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim x, y, hani, seikei, s As Integer
+        Dim x, y, hani, seikei, s, beki As Integer
         Dim moji As String
         moji = "答え"
         ' Answers are drawn over the question sheet without clearing it, at x 400 right of the
@@ -79,17 +79,23 @@ Public Class Form83
             ' For mon 12345, keta 4 and yuko 3: hani 100, seikei 123, s 100, giving 1.23×10 with
             ' exponent 4.
             hani = 10 ^ (keta(n) - yuko(n) + 1)
-            ' Assigning the Double to Integer rounds, with exact halves going to the even
-            ' neighbour: 123.5 becomes 124, 122.5 becomes 122.
-            seikei = mon(n) / hani
+            ' Exact halves round up (四捨五入): 122.5 becomes 123.
+            seikei = Math.Round(mon(n) / hani, MidpointRounding.AwayFromZero)
             s = 10 ^ (yuko(n) - 1)
+            beki = keta(n)
+            ' 99960 to 3 digits rounds up to 1000, which is written 1.00×10 with exponent 5.
+            If seikei = 10 * s Then
+                seikei = s
+                beki = keta(n) + 1
+            End If
             y = (n - 1) * 40 + 80
-            mong.DrawString((seikei / s).ToString & "×10", fnt, Brushes.Black, x, y)
+            ' "F" keeps the significant trailing zeros: 120 to 3 digits is 1.20.
+            mong.DrawString((seikei / s).ToString("F" & (yuko(n) - 1)) & "×10", fnt, Brushes.Black, x, y)
             Dim sen As Integer
             ' About 10 pixels per character of the mantissa plus 52 for ×10; for 1.23 the exponent
             ' sits 92 pixels right.
-            sen = (seikei / s).ToString.Length * 10 + 52
-            mong.DrawString(keta(n).ToString, fnts, Brushes.Black, x + sen, y)
+            sen = (seikei / s).ToString("F" & (yuko(n) - 1)).Length * 10 + 52
+            mong.DrawString(beki.ToString, fnts, Brushes.Black, x + sen, y)
         Next
         PictureBox1.Image = (monimg)
     End Sub

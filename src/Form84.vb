@@ -42,6 +42,7 @@ Public Class Form84
         Dim mon5 As Integer
         Dim mon6 As Integer
         Dim sisu As Integer
+        Dim beki As Integer
         Dim sb2 As Integer
         Dim ketab As Integer
         Dim sbw As Integer
@@ -65,18 +66,25 @@ Public Class Form84
         msg = "答え"
         mong.DrawString(msg, fnt, Brushes.Red, sb, 50 * bai + ketab)
         For i As Integer = 1 To 10
-            ' Example: mon 34567, keta 4, yuko 3 gives mon5 = 100 and mon6 = 346. Assigning the
-            ' Double to an Integer rounds it, with halves going to the even digit.
+            ' Example: mon 34567, keta 4, yuko 3 gives mon5 = 100 and mon6 = 346. Exact halves
+            ' round up (四捨五入).
             mon5 = 10 ^ (keta(i) - yuko(i) + 1)
-            mon6 = mon(i) / mon5
+            mon6 = Math.Round(mon(i) / mon5, MidpointRounding.AwayFromZero)
             ' Dividing by 10^(yuko-1) leaves one integer digit, so 346 / 100 is drawn as "3.46×10"
             ' with superscript 4.
             sisu = 10 ^ (yuko(i) - 1)
+            beki = keta(i)
+            ' A round-up to 10^yuko, as 99960 to 3 digits, is written 1.00×10 with exponent 5.
+            If mon6 = 10 * sisu Then
+                mon6 = sisu
+                beki = keta(i) + 1
+            End If
             sbw = ((i - 1) * 40 + 80) * bai
             mong.DrawString("(" + i.ToString + ")", fnt, Brushes.Black, sb - 50 * bai, sbw + ketab)
-            mong.DrawString((mon6 / sisu).ToString + "×10", fnt, Brushes.Black, sb, sbw + ketab)
-            sb2 = ((mon6 / sisu).ToString.Length * 9 + 52) * bai
-            mong.DrawString(keta(i).ToString, fnts, Brushes.Black, sb + sb2, sbw + ketab)
+            ' "F" keeps the significant trailing zeros: 120 to 3 digits is 1.20.
+            mong.DrawString((mon6 / sisu).ToString("F" & (yuko(i) - 1)) + "×10", fnt, Brushes.Black, sb, sbw + ketab)
+            sb2 = ((mon6 / sisu).ToString("F" & (yuko(i) - 1)).Length * 9 + 52) * bai
+            mong.DrawString(beki.ToString, fnts, Brushes.Black, sb + sb2, sbw + ketab)
         Next
         PictureBox1.Image = monimg
     End Sub

@@ -53,8 +53,8 @@ Public Class Form85
                 Case 1
                     mon(i) = rnd.Next(10, 99)
                     monmo(i) = (mon(i) / 10).ToString
-                    ' 10 / 10 prints as "1", so ".0" keeps the second significant figure.
-                    If mon(i) = 10 Then
+                    ' 20 / 10 prints as "2", so ".0" keeps the second significant figure.
+                    If mon(i) Mod 10 = 0 Then
                         monmo(i) = monmo(i) + ".0"
                     End If
                     monmo2(i) = monmo(i) & "5"
@@ -65,8 +65,9 @@ Public Class Form85
                 Case 2
                     mon(i) = rnd.Next(100, 999)
                     monmo(i) = (mon(i) / 100).ToString
-                    ' Restores a trailing significant zero, so 120 is shown as "1.20".
-                    If mon(i) Mod 10 = 0 Then
+                    ' Restores the trailing significant zeros, so 120 is shown as "1.20" and 200 as
+                    ' "2.00".
+                    If mon(i) Mod 10 = 0 AndAlso mon(i) Mod 100 <> 0 Then
                         monmo(i) = monmo(i) + "0"
                     End If
                     If mon(i) Mod 100 = 0 Then
@@ -79,10 +80,10 @@ Public Class Form85
                 Case 3
                     mon(i) = rnd.Next(1000, 9999)
                     monmo(i) = (mon(i) / 1000).ToString
-                    If mon(i) Mod 10 = 0 Then
+                    If mon(i) Mod 10 = 0 AndAlso mon(i) Mod 100 <> 0 Then
                         monmo(i) = monmo(i) + "0"
                     End If
-                    If mon(i) Mod 100 = 0 Then
+                    If mon(i) Mod 100 = 0 AndAlso mon(i) Mod 1000 <> 0 Then
                         monmo(i) = monmo(i) + "00"
                     End If
                     If mon(i) Mod 1000 = 0 Then

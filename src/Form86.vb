@@ -1,3 +1,2 @@
 Public Class Form86
-    Inherits Form
 End Class
