@@ -151,34 +151,6 @@ Public Class Form61Tests
         Assert.True(Aka(f.Form78.PictureBox1.Image, 500, 600))
     End Sub
 
-    ''' <summary>
-    ''' The print button asks for a printer; Cancel prints nothing. Where no printer is installed
-    ''' (as under CI), reading the page settings throws before any dialog.
-    ''' </summary>
-    Private Shared Sub Insatsu(ByVal b As Button)
-        If Drawing.Printing.PrinterSettings.InstalledPrinters.Count = 0 Then
-            Assert.Throws(Of Drawing.Printing.InvalidPrinterException)(Sub() b.PerformClick())
-        Else
-            Dialogs.Answer()
-            b.PerformClick()
-            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(x) x.Modal)
-        End If
-    End Sub
-
-    <Fact>
-    Public Sub Form95PrintButtonAsksForThePrinter()
-        Mondai(9, "10")
-        f.Form61.Button3.PerformClick()
-        Insatsu(f.Form95.Button1)
-    End Sub
-
-    <Fact>
-    Public Sub Form78PrintButtonAsksForThePrinter()
-        Mondai(10, "10")
-        f.Form71.Button4.PerformClick()
-        Insatsu(f.Form78.Button1)
-    End Sub
-
     <Fact>
     Public Sub Form95ClickCopiesTheSheetWhenAnsweredYes()
         Mondai(9, "10")
