@@ -1,4 +1,5 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: CloseForms>
 
 Public Class StartTests
     <Fact>
