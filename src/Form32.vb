@@ -11,7 +11,8 @@ Public Class Form32
     End Sub
 
     ' Scales the 500×500 drawing to 400×350 as Form44 does, so the 400×300 bitmap holds the graph.
-    Private Function utusi(moto As Bitmap) As Bitmap
+    ' Form33 to Form36 copy their graphs with it too.
+    Public Shared Function utusi(moto As Bitmap) As Bitmap
         Dim bmp As New Bitmap(400, 300)
         Dim g2 As Graphics = Graphics.FromImage(bmp)
         g2.DrawImage(moto, 0, 0, 400, 350)

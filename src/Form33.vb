@@ -4,19 +4,11 @@ Public Class Form33
     ''' its other tables' graphs into the same img0..img3.
     ''' </summary>
     Private Sub Form33_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        PictureBox1.Image = utusi(Form31.img0)
-        PictureBox2.Image = utusi(Form31.img1)
-        PictureBox3.Image = utusi(Form31.img2)
-        PictureBox4.Image = utusi(Form31.img3)
+        PictureBox1.Image = Form32.utusi(Form31.img0)
+        PictureBox2.Image = Form32.utusi(Form31.img1)
+        PictureBox3.Image = Form32.utusi(Form31.img2)
+        PictureBox4.Image = Form32.utusi(Form31.img3)
     End Sub
-
-    ' Scales the 500×500 drawing to 400×350 as Form44 does, so the 400×300 bitmap holds the graph.
-    Private Function utusi(moto As Bitmap) As Bitmap
-        Dim bmp As New Bitmap(400, 300)
-        Dim g2 As Graphics = Graphics.FromImage(bmp)
-        g2.DrawImage(moto, 0, 0, 400, 350)
-        Return bmp
-    End Function
 
     Private Sub PictureBox1_MouseClick(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseClick, PictureBox2.MouseClick, PictureBox3.MouseClick, PictureBox4.MouseClick
         Dim result As DialogResult
