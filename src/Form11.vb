@@ -743,11 +743,10 @@ Public Class Form11
             ' With an odd count the middle position is (num-1)/2+1, so num 31 uses jha(16).
             hyou = jha((num - 1) / 2 + 1)
         End If
-        ' Assigning to an Integer rounds the Double quotient, so total holds ten times the mean
-        ' rounded to one decimal. For example, gokei 187 and num 30 give 62.33, which becomes 62
-        ' and is shown as 6.2 by total / 10. Halves round to the even neighbour, so 30.5 becomes
-        ' 30.
-        total = gokei * 10 / num
+        ' The Double quotient is rounded, so total holds ten times the mean rounded to one
+        ' decimal. For example, gokei 187 and num 30 give 62.33, which becomes 62 and is shown as
+        ' 6.2 by total / 10. Halves round up, so 30.5 becomes 31.
+        total = Math.Round(gokei * 10 / num, MidpointRounding.AwayFromZero)
         s1 = ""
         ' Every score whose count equals the highest count is listed, so a tie gives an answer
         ' such as "3,7".
@@ -908,7 +907,7 @@ Public Class Form11
         For i As Integer = 0 To 9
             g.DrawString(i.ToString, fntmg, Brushes.Black, 150 + (i + 1) * 50 + 15, 275)
         Next i
-        g.DrawString("10", fntmg, Brushes.Black, 150 + (9 + 1) * 50 + 15, 275)
+        g.DrawString("10", fntmg, Brushes.Black, 150 + (10 + 1) * 50 + 10, 275)
         g.DrawString("得点", fntmg, Brushes.Black, 150, 275)
         g.DrawString("度数", fntmg, Brushes.Black, 150, 315)
         g.DrawRectangle(pen2b, 150, 270, 600, 80)
@@ -1060,7 +1059,7 @@ Public Class Form11
             hyou = jha((num - 1) / 2 + 1)
         End If
         ' This uses the same rounding as Button3, and total / 10 is printed as the answer.
-        total = gokei * 10 / num
+        total = Math.Round(gokei * 10 / num, MidpointRounding.AwayFromZero)
         sr3 = ""
         Dim datot As Integer
         datot = ha.Max
@@ -1104,7 +1103,7 @@ Public Class Form11
         For i As Integer = 0 To 9
             g.DrawString(i.ToString, fntmg, Brushes.Black, 150 + (i + 1) * 50 + 15, 275)
         Next i
-        g.DrawString("10", fntmg, Brushes.Black, 150 + (9 + 1) * 50 + 15, 275)
+        g.DrawString("10", fntmg, Brushes.Black, 150 + (10 + 1) * 50 + 10, 275)
         g.DrawString("得点", fntmg, Brushes.Black, 150, 275)
         g.DrawString("度数", fntmg, Brushes.Black, 150, 315)
         g.DrawRectangle(pen2b, 150, 270, 600, 80)

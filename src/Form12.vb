@@ -14,7 +14,7 @@ Public Class Form12
             If i > 0 Then st = st & "＋"
             st = st & i.ToString & "×" & Form11.ha(i).ToString
         Next i
-        total = gokei * 10 / Form11.dototal
+        total = Math.Round(gokei * 10 / Form11.dototal, MidpointRounding.AwayFromZero)
         Label1.Text = "平均値＝(得点×度数)の合計÷度数の合計" & vbCrLf & st & "＝" & gokei.ToString & vbCrLf &
             gokei.ToString & "÷" & Form11.dototal.ToString & "＝" & (gokei / Form11.dototal).ToString & vbCrLf &
             "平均値は　" & (total / 10).ToString

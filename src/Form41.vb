@@ -1203,10 +1203,10 @@ Public Class Form41
         For j0 = 0 To ak1
             ii2 = ii2 + akaikyu(j0) * adak(j0) * 10
         Next
-        ' Grouped mean, scaled by 10. Storing the quotient in an Integer rounds it to one decimal
-        ' place. A product sum of 245 over 30 readings gives 2450 / 30 = 81.67, stored as 82 and
-        ' shown as 8.2.
-        ii2 = ii2 / akt
+        ' Grouped mean, scaled by 10. The quotient is rounded half up to one decimal place. A
+        ' product sum of 245 over 30 readings gives 2450 / 30 = 81.67, stored as 82 and shown as
+        ' 8.2.
+        ii2 = Math.Round(ii2 / akt, MidpointRounding.AwayFromZero)
         t4 = (ii2 / 10).ToString
 
 
@@ -1218,7 +1218,7 @@ Public Class Form41
             ii2 = ii2 + da(i) * 10
         Next
         t7 = (ii2 / 10).ToString
-        ii2 = ii2 / num
+        ii2 = Math.Round(ii2 / num, MidpointRounding.AwayFromZero)
         ' Quartiles use the halves rule: the median splits the sorted data, and each quartile is
         ' the median of one half. When num is odd the middle value is left out of both halves. num
         ' = 30 gives Q1 = asort2(8), median = mean of asort2(15) and asort2(16), Q3 = asort2(23).
@@ -1562,9 +1562,9 @@ Public Class Form41
             g.DrawString("計 " + (gokei).ToString, fnt16, Brushes.Black, adx + 950, ady + 95 + 40 * (sbu2 - 2))
 
         End If
-        ' Mean from the provisional mean, kept in tenths and rounded by the Integer. gokei -12
-        ' over 30 readings with ii1 = 8 gives -4 + 80 = 76, shown as 7.6.
-        t5 = gokei * 10 / num + ii1 * 10
+        ' Mean from the provisional mean, kept in tenths, the whole value rounded half up. gokei
+        ' -12 over 30 readings with ii1 = 8 gives -4 + 80 = 76, shown as 7.6.
+        t5 = Math.Round(gokei * 10 / num + ii1 * 10, MidpointRounding.AwayFromZero)
 
         If kpri0 = True Then g.DrawString((t5 / 10).ToString + "点", fnt1, Brushes.Black, adx + 1100, ady + 95 + 40 * (sbu2 - 1))
         If kpri0 = True Then g.DrawString("平均 ", fnt1, Brushes.Black, adx + 1030, ady + 95 + 40 * (sbu2 - 1))
@@ -1609,7 +1609,7 @@ Public Class Form41
         gyou2(100, ady, "範囲", 8)
         If kpri0 = True Then gyou2(180, ady, t6, 20)
         gyou2(300, ady, "平均値", 8)
-        If kpri0 = True Then t5 = gokei * 10 / num + ii1 * 10 : gyou2(400, ady, (t5 / 10).ToString, 20)
+        If kpri0 = True Then t5 = Math.Round(gokei * 10 / num + ii1 * 10, MidpointRounding.AwayFromZero) : gyou2(400, ady, (t5 / 10).ToString, 20)
         gyou2(600, ady, "中央値", 8)
         If kpri0 = True Then gyou2(700, ady, (as9).ToString, 20)
         gyou2(900, ady, "最頻値", 8)
@@ -1888,16 +1888,16 @@ Public Class Form41
         For j0 = 0 To ak1
             j = j + akaikyu(j0) * adak(j0) * 10
         Next
-        ' Grouped mean rounded to one decimal through the Integer, as in Insatu.
-        j = j / akt
+        ' Grouped mean rounded half up to one decimal, as in Insatu.
+        j = Math.Round(j / akt, MidpointRounding.AwayFromZero)
         Label14.Text = (j / 10)
         j = 0
 
         For i = 1 To num
             j = j + da(i) * 10
         Next
-        ' j is rounded at every step and again after the division, so the mean shows one decimal.
-        j = j / num
+        ' j is rounded at every step and the quotient half up, so the mean shows one decimal.
+        j = Math.Round(j / num, MidpointRounding.AwayFromZero)
         Label14.Text = Label14.Text + "    (資料直接　" + (j / 10).ToString + ")"
 
         ' Same position rules as Insatu. The two copies must be changed together.

@@ -80,8 +80,6 @@ Public Class Form82
 
         e.Graphics.DrawImage(monimg, rect) '印刷する位置と大きさを指定
         e.HasMorePages = False
-        ' The bitmap is disposed after this one page, so a form instance can print only once.
-        monimg.Dispose()
 
     End Sub
 

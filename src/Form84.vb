@@ -96,6 +96,5 @@ Public Class Form84
         ' Stretches the whole sheet to fill the margin bounds.
         e.Graphics.DrawImage(monimg, rect)
         e.HasMorePages = False
-        monimg.Dispose()
     End Sub
 End Class

@@ -94,7 +94,6 @@ Public Class Form87
 
         e.Graphics.DrawImage(monimg, marginBounds)
         e.HasMorePages = False
-        monimg.Dispose()
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim pd As New PrintDocument()

@@ -96,6 +96,42 @@ Public Class Form11Tests
         Assert.True(f11.Button5.Visible)
     End Sub
 
+    ' 20 scores totalling 4k + 1 have a mean on an exact half, 2k.5 in tenths: 解答, Form12 and the
+    ' answer sheet round it up, not to the even 2k.
+    <Fact>
+    Public Sub MeanOnAnExactHalfRoundsUp()
+        Dim f11 = Problem("20")
+        Do Until Scores(f11).Sum() Mod 4 = 1
+            f11.Button1.PerformClick()
+        Loop
+        Dim mean = (((Scores(f11).Sum() + 1) \ 2) / 10).ToString()
+        f11.Button3.PerformClick()
+        Assert.True(Expected(110, 240, "平均値は　" & mean) = RedRows(CType(f11.PictureBox1.Image, Bitmap), 110), "解答")
+        F.Form12.Close()
+        f11.Button5.PerformClick()
+        Assert.EndsWith("平均値は　" & mean, F.Form12.Label1.Text)
+        ' The sheet's answer line, drawn again with the expected mean, must not change.
+        f11.Button8.PerformClick()
+        Dim sheet = CType(F.Form94.PictureBox1.Image, Bitmap)
+        Dim area As New Rectangle(940, 760, 360, 60)
+        Dim drawn = sheet.Clone(area, sheet.PixelFormat)
+        Graphics.FromImage(sheet).FillRectangle(Brushes.White, area)
+        f11.gyou2(950, 770, "答え　平均値 " & mean, 46)
+        Assert.True(Enumerable.Range(0, area.Width * area.Height).All(Function(i) drawn.GetPixel(i Mod area.Width, i \ area.Width) = sheet.GetPixel(area.X + i Mod area.Width, area.Y + i \ area.Width)), "sheet")
+    End Sub
+
+    ' The count of score 10 is the frequency table's last column, 700 to 750, on both sheets.
+    <Fact>
+    Public Sub SheetsHeadTheLastColumnWith10()
+        Dim f11 = Problem("20")
+        f11.Button3.PerformClick()
+        For Each b In {f11.Button7, f11.Button8}
+            b.PerformClick()
+            Dim sheet = CType(If(b Is f11.Button7, F.Form93.PictureBox1.Image, F.Form94.PictureBox1.Image), Bitmap)
+            Assert.True(Enumerable.Range(704, 42).Any(Function(x) Enumerable.Range(276, 22).Any(Function(y) sheet.GetPixel(x, y).R < 128)))
+        Next
+    End Sub
+
     <Fact>
     Public Sub RangeOfASmallerProblemIgnoresTheLargerOneBefore()
         Dim f11 = Problem("40")

@@ -111,18 +111,21 @@ Public Class Form41Tests
         Assert.True(f.Label12.Visible And f.Label19.Visible)
     End Sub
 
+    ' A February of 28 readings whose mean, 4270 tenths / 28 = 152.5, is an exact half.
     <Fact>
     Public Sub KaitouShowsTableAndDirectValues()
-        Dim f = Yobi(Apr)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "form41half.txt")
+        IO.File.WriteAllText(file, "東京,平均気温,℃,2021,2,28," & String.Join(",", Readings(Apr).Take(27)) & ",17.8,")
+        Dim f = Yobi(file)
         f.Button12.PerformClick()
-        Dim v = Readings(Apr).OrderBy(Function(x) x).ToArray()
+        Dim v = Readings(file).OrderBy(Function(x) x).ToArray()
         Dim counts = f.d3label.Skip(1).Take(f.ak1).Select(Function(l) CInt(l.Text)).ToArray()
         Dim kv = f.k3label.Skip(1).Take(f.ak1).Select(Function(l) CInt(l.Text)).ToArray()
         Assert.EndsWith("(資料直接　" & Math.Round(v.Max - v.Min, 1) & ")", f.Label12.Text)
         Assert.Equal(kv(Array.IndexOf(counts, counts.Max)).ToString, f.Label13.Text)
-        Dim tableMean = CInt(Enumerable.Range(0, f.ak1).Sum(Function(i) kv(i) * counts(i) * 10) / 30) / 10
-        Assert.Equal(tableMean & "    (資料直接　" & CInt(v.Sum(Function(x) CInt(x * 10)) / 30) / 10 & ")", f.Label14.Text)
-        Assert.EndsWith("(資料直接　" & (v(14) + v(15)) / 2 & ")", f.Label15.Text)
+        Dim tableMean = Math.Round(Enumerable.Range(0, f.ak1).Sum(Function(i) kv(i) * counts(i) * 10) / 28, MidpointRounding.AwayFromZero) / 10
+        Assert.Equal(tableMean & "    (資料直接　15.3)", f.Label14.Text)
+        Assert.EndsWith("(資料直接　" & (v(13) + v(14)) / 2 & ")", f.Label15.Text)
     End Sub
 
     <Fact>

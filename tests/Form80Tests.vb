@@ -119,6 +119,24 @@ Public Class Form80Tests
     End Sub
 
     <Fact>
+    Public Sub SheetsForm82Form84Form87PrintPageAfterPageAndKeepTheirImage()
+        For Each form In New Func(Of Form)() {Function() forms.Form80, Function() forms.Form83, Function() forms.Form85}
+            Dim f = Reopened(form)
+            CType(f.Controls("Button1"), Button).PerformClick()
+            CType(f.Controls("Button4"), Button).PerformClick()
+        Next
+        For Each sheet As Form In {forms.Form82, forms.Form84, forms.Form87}
+            Using page As New Bitmap(400, 600), g = Graphics.FromImage(page)
+                For i = 1 To 2
+                    Dim e As New Drawing.Printing.PrintPageEventArgs(g, New Rectangle(20, 20, 360, 560), New Rectangle(0, 0, 400, 600), Nothing)
+                    sheet.GetType().GetMethod("pd_PrintPage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(sheet, {sheet, e})
+                Next
+            End Using
+            Assert.Equal(1560, CType(sheet.Controls.Find("PictureBox1", True).Single(), PictureBox).Image.Width)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub SignificantFiguresRoundHalfUpKeepZerosAndCarryOnScreenAndSheet()
         forms.Form83.Close()
         forms.Form83.Show()
