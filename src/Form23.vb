@@ -4,12 +4,7 @@ Public Class Form23
     ''' Form21 redraws for each new problem.
     ''' </summary>
     Private Sub Form23_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim bmp As New Bitmap(400, 300)
-        Dim g2 As Graphics = Graphics.FromImage(bmp)
-
-        ' Scales the 500×500 drawing to 400×350 as Form44 does.
-        g2.DrawImage(Form21.imga, 0, 0, 400, 350)
-        PictureBox1.Image = bmp
+        PictureBox1.Image = Form32.utusi(Form21.imga)
     End Sub
 
     Private Sub PictureBox1_MouseClick(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseClick

@@ -11,7 +11,7 @@ Public Class Form32
     End Sub
 
     ' Scales the 500×500 drawing to 400×350 as Form44 does, so the 400×300 bitmap holds the graph.
-    ' Form33 to Form36 copy their graphs with it too.
+    ' Form22, Form23 and Form33 to Form36 copy their graphs with it too.
     Public Shared Function utusi(moto As Bitmap) As Bitmap
         Dim bmp As New Bitmap(400, 300)
         Dim g2 As Graphics = Graphics.FromImage(bmp)
