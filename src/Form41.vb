@@ -1609,7 +1609,7 @@ Public Class Form41
         gyou2(100, ady, "範囲", 8)
         If kpri0 = True Then gyou2(180, ady, t6, 20)
         gyou2(300, ady, "平均値", 8)
-        If kpri0 = True Then t5 = Math.Round(gokei * 10 / num + ii1 * 10, MidpointRounding.AwayFromZero) : gyou2(400, ady, (t5 / 10).ToString, 20)
+        If kpri0 = True Then gyou2(400, ady, (t5 / 10).ToString, 20)
         gyou2(600, ady, "中央値", 8)
         If kpri0 = True Then gyou2(700, ady, (as9).ToString, 20)
         gyou2(900, ady, "最頻値", 8)
