@@ -1368,9 +1368,9 @@ Public Class Form41
                     End If
                 Next
         End Select
-        ' The interquartile range, kept in tenths and rounded to an Integer so Single noise does
-        ' not print.
-        ii3 = ((as7 - as5) * 10)
+        ' The interquartile range, kept in hundredths (a quartile may be the mean of two readings)
+        ' and rounded to an Integer so Single noise does not print.
+        ii3 = ((as7 - as5) * 100)
         ady = 440
         gyou2(100, ady, "範囲", 8)
         If kpri0 = True Then gyou2(180, ady, (t5 / 10).ToString, 20)
@@ -1385,7 +1385,7 @@ Public Class Form41
         gyou2(500, ady, "第3四分位数", 8)
         If kpri0 = True Then gyou2(670, ady, (as7).ToString, 20)
         gyou2(900, ady, "四分位範囲", 8)
-        If kpri0 = True Then gyou2(1060, ady, ((ii3 / 10).ToString), 20)
+        If kpri0 = True Then gyou2(1060, ady, ((ii3 / 100).ToString), 20)
 
         t2 = "　資料の平均気温" + num.ToString + "日の合計は，" + t7 + "℃であった。この資料から直接，範囲，平均値(小数第1位まで)，中央値，第1四分位数，第3四分位数，四分位範囲を求めなさい。"
 
@@ -2042,13 +2042,13 @@ Public Class Form41
                 Next
         End Select
 
-        j = ((as7 - as5) * 10)
+        j = ((as7 - as5) * 100)
 
 
         Label15.Text = as9.ToString + "      (資料直接　" + as6.ToString + ")"
         Label16.Text = as8.ToString + "      (資料直接　" + as5.ToString + ")"
         Label17.Text = as4.ToString + "      (資料直接　" + as7.ToString + ")"
-        Label18.Text = ((as4 - as8).ToString) + "        (資料直接　" + ((j / 10).ToString) + ")"
+        Label18.Text = ((as4 - as8).ToString) + "        (資料直接　" + ((j / 100).ToString) + ")"
     End Sub
     ''' <summary>
     ''' Builds the class, class value and frequency columns as labels. Index 0 is the header, 1..k

@@ -111,7 +111,8 @@ Public Class Form41Tests
         Assert.True(f.Label12.Visible And f.Label19.Visible)
     End Sub
 
-    ' A February of 28 readings whose mean, 4270 tenths / 28 = 152.5, is an exact half.
+    ' A February of 28 readings whose mean, 4270 tenths / 28 = 152.5, is an exact half, and whose
+    ' first quartile, 13.35, has hundredths: the 四分位範囲 on the screen and the sheet keeps them.
     <Fact>
     Public Sub KaitouShowsTableAndDirectValues()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "form41half.txt")
@@ -126,6 +127,16 @@ Public Class Form41Tests
         Dim tableMean = Math.Round(Enumerable.Range(0, f.ak1).Sum(Function(i) kv(i) * counts(i) * 10) / 28, MidpointRounding.AwayFromZero) / 10
         Assert.Equal(tableMean & "    (資料直接　15.3)", f.Label14.Text)
         Assert.EndsWith("(資料直接　" & (v(13) + v(14)) / 2 & ")", f.Label15.Text)
+        Dim iqr = ((CDec(v(20)) + CDec(v(21))) / 2 - (CDec(v(6)) + CDec(v(7))) / 2).ToString()
+        Assert.EndsWith("(資料直接　" & iqr & ")", f.Label18.Text)
+        ' The sheet's 四分位範囲, drawn again with the expected value, must not change.
+        f.Button15.PerformClick()
+        Dim sheet = CType(資料整理新.My.MyProject.Forms.Form94.PictureBox1.Image, Bitmap)
+        Dim area As New Rectangle(1055, 485, 240, 60)
+        Dim drawn = sheet.Clone(area, sheet.PixelFormat)
+        Graphics.FromImage(sheet).FillRectangle(Brushes.White, area)
+        f.gyou2(1060, 495, iqr, 20)
+        Assert.True(Enumerable.Range(0, area.Width * area.Height).All(Function(i) drawn.GetPixel(i Mod area.Width, i \ area.Width) = sheet.GetPixel(area.X + i Mod area.Width, area.Y + i \ area.Width)), "sheet")
     End Sub
 
     <Fact>
