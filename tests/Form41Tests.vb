@@ -131,12 +131,7 @@ Public Class Form41Tests
         Assert.EndsWith("(資料直接　" & iqr & ")", f.Label18.Text)
         ' The sheet's 四分位範囲, drawn again with the expected value, must not change.
         f.Button15.PerformClick()
-        Dim sheet = CType(資料整理新.My.MyProject.Forms.Form94.PictureBox1.Image, Bitmap)
-        Dim area As New Rectangle(1055, 485, 240, 60)
-        Dim drawn = sheet.Clone(area, sheet.PixelFormat)
-        Graphics.FromImage(sheet).FillRectangle(Brushes.White, area)
-        f.gyou2(1060, 495, iqr, 20)
-        Assert.True(Enumerable.Range(0, area.Width * area.Height).All(Function(i) drawn.GetPixel(i Mod area.Width, i \ area.Width) = sheet.GetPixel(area.X + i Mod area.Width, area.Y + i \ area.Width)), "sheet")
+        Assert.True(Sheets.Unchanged(CType(資料整理新.My.MyProject.Forms.Form94.PictureBox1.Image, Bitmap), New Rectangle(1055, 485, 240, 60), Sub() f.gyou2(1060, 495, iqr, 20)), "sheet")
     End Sub
 
     <Fact>
