@@ -1232,7 +1232,7 @@ Public Class Form41
 
                 as5 = (asort2((num - 1) / 4) + asort2((num - 1) / 4 + 1)) / 2
                 as6 = (asort2((num - 1) / 2 + 1))
-                as7 = (asort2((num - 1) * 3 / 4) + asort2((num - 1) * 3 / 4 + 1)) / 2
+                as7 = (asort2((num - 1) * 3 / 4 + 1) + asort2((num - 1) * 3 / 4 + 2)) / 2
             Case 2
                 as5 = asort2((num - 2) / 4 + 1)
                 as6 = (asort2((num) / 2) + asort2((num) / 2 + 1)) / 2
@@ -1910,7 +1910,7 @@ Public Class Form41
 
                 as5 = (asort2((num - 1) / 4) + asort2((num - 1) / 4 + 1)) / 2
                 as6 = (asort2((num - 1) / 2 + 1))
-                as7 = (asort2((num - 1) * 3 / 4) + asort2((num - 1) * 3 / 4 + 1)) / 2
+                as7 = (asort2((num - 1) * 3 / 4 + 1) + asort2((num - 1) * 3 / 4 + 2)) / 2
             Case 2
                 as5 = asort2((num - 2) / 4 + 1)
                 as6 = (asort2(num / 2) + asort2(num / 2 + 1)) / 2

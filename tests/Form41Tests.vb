@@ -111,15 +111,22 @@ Public Class Form41Tests
         Assert.True(f.Label12.Visible And f.Label19.Visible)
     End Sub
 
+    ' A February of the given readings, loaded with データ呼込, then 解答.
+    Private Shared Function Kaitou(readings As Single()) As 資料整理新.Form41
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "form41feb.txt")
+        IO.File.WriteAllText(file, "東京,平均気温,℃,2021,2," & readings.Length & "," & String.Join(",", readings) & ",")
+        Dim f = Yobi(file)
+        f.Button12.PerformClick()
+        Return f
+    End Function
+
     ' A February of 28 readings whose mean, 4270 tenths / 28 = 152.5, is an exact half, and whose
     ' first quartile, 13.35, has hundredths: the 四分位範囲 on the screen and the sheet keeps them.
     <Fact>
     Public Sub KaitouShowsTableAndDirectValues()
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "form41half.txt")
-        IO.File.WriteAllText(file, "東京,平均気温,℃,2021,2,28," & String.Join(",", Readings(Apr).Take(27)) & ",17.8,")
-        Dim f = Yobi(file)
-        f.Button12.PerformClick()
-        Dim v = Readings(file).OrderBy(Function(x) x).ToArray()
+        Dim v = Readings(Apr).Take(27).Concat({17.8F}).ToArray()
+        Dim f = Kaitou(v)
+        Array.Sort(v)
         Dim counts = f.d3label.Skip(1).Take(f.ak1).Select(Function(l) CInt(l.Text)).ToArray()
         Dim kv = f.k3label.Skip(1).Take(f.ak1).Select(Function(l) CInt(l.Text)).ToArray()
         Assert.EndsWith("(資料直接　" & Math.Round(v.Max - v.Min, 1) & ")", f.Label12.Text)
@@ -132,6 +139,19 @@ Public Class Form41Tests
         ' The sheet's 四分位範囲, drawn again with the expected value, must not change.
         f.Button15.PerformClick()
         Assert.True(Sheets.Unchanged(CType(資料整理新.My.MyProject.Forms.Form94.PictureBox1.Image, Bitmap), New Rectangle(1055, 485, 240, 60), Sub() f.gyou2(1060, 495, iqr, 20)), "sheet")
+    End Sub
+
+    ' With 29 readings the median, the 15th, is left out of both halves: Q3 is the mean of the
+    ' 22nd and 23rd, on the screen and the sheet.
+    <Fact>
+    Public Sub KaitouOfAnOddMonthLeavesTheMedianOutOfQ3()
+        Dim f = Kaitou(Readings(Apr).Take(29).ToArray())
+        Dim v = Readings(Apr).Take(29).Select(Function(x) CDec(x)).OrderBy(Function(x) x).ToArray()
+        Dim q3 = (v(21) + v(22)) / 2
+        Assert.EndsWith("(資料直接　" & CDbl(q3).ToString() & ")", f.Label17.Text)
+        Assert.EndsWith("(資料直接　" & CDbl(q3 - (v(6) + v(7)) / 2).ToString() & ")", f.Label18.Text)
+        f.Button15.PerformClick()
+        Assert.True(Sheets.Unchanged(CType(資料整理新.My.MyProject.Forms.Form94.PictureBox1.Image, Bitmap), New Rectangle(665, 485, 200, 60), Sub() f.gyou2(670, 495, CDbl(q3).ToString(), 20)), "sheet")
     End Sub
 
     <Fact>
