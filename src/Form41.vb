@@ -1102,9 +1102,9 @@ Public Class Form41
         For bb = 0 To 7
             g.DrawString((bb + 21).ToString, fntn, Brushes.Black, adx + 50 + 3 + 120 * bb, ady + 0 + 153)
         Next
-        If num = 30 Or num = 31 Then
+        If num >= 29 Then
             g.DrawString("29", fntn, Brushes.Black, adx + 50 + 3 + 960, ady + 0 + 153)
-            g.DrawString("30", fntn, Brushes.Black, adx + 50 + 3 + 1080, ady + 0 + 153)
+            If num >= 30 Then g.DrawString("30", fntn, Brushes.Black, adx + 50 + 3 + 1080, ady + 0 + 153)
         End If
         If num = 31 Then
             g.DrawLine(pen2b, adx + 50, ady + 240, adx + 50 + 120, ady + 240)

@@ -151,7 +151,12 @@ Public Class Form41Tests
         Assert.EndsWith("(資料直接　" & CDbl(q3).ToString() & ")", f.Label17.Text)
         Assert.EndsWith("(資料直接　" & CDbl(q3 - (v(6) + v(7)) / 2).ToString() & ")", f.Label18.Text)
         f.Button15.PerformClick()
-        Assert.True(Sheets.Unchanged(CType(資料整理新.My.MyProject.Forms.Form94.PictureBox1.Image, Bitmap), New Rectangle(665, 485, 200, 60), Sub() f.gyou2(670, 495, CDbl(q3).ToString(), 20)), "sheet")
+        Dim sheet = CType(資料整理新.My.MyProject.Forms.Form94.PictureBox1.Image, Bitmap)
+        Assert.True(Sheets.Unchanged(sheet, New Rectangle(665, 485, 200, 60), Sub() f.gyou2(670, 495, CDbl(q3).ToString(), 20)), "sheet")
+        ' The sorted table's 順 half of the 29th cell holds "29", that of the struck-out 30th none.
+        Dim blank = Function(x As Integer) Enumerable.Range(0, 36 * 46).All(Function(i) sheet.GetPixel(x + i Mod 36, 242 + i \ 36).ToArgb() = Color.White.ToArgb())
+        Assert.False(blank(1012), "29")
+        Assert.True(blank(1132), "30")
     End Sub
 
     <Fact>
