@@ -202,7 +202,7 @@ Public Class Form11
                 g.DrawString(kt1, fnt, Brushes.Black, xx + dx + 3, yy)
                 dx = dx + kt1.Length * 16
                 dxs = dxs + kt1.Length
-                g.DrawArc(pen1b, dx - kt1.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                g.DrawArc(pen1b, xx + dx - kt1.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
             ElseIf Strings.Left(st, 1) = "£" Then
                 st = st.Remove(0, 1) & "   "
                 kk = st.IndexOf("£")
@@ -217,8 +217,8 @@ Public Class Form11
                 ' the number of full-width characters. For example, "x資" has LenB 3 and Length 2,
                 ' so it contains one full-width character.
                 If kt1.Length = LenB(kt1) Then
-                    dx = dx + kt1.Length * 32
-                    dxs = dxs + kt1.Length
+                    dx = dx + kt1.Length * 14
+                    dxs = dxs + kt1.Length / 2
                 Else
                     dx = dx + (LenB(kt1) - kt1.Length) * 32 + (kt1.Length - (LenB(kt1) - kt1.Length)) * 14
                     dxs = dxs + (LenB(kt1) - kt1.Length) + (kt1.Length - (LenB(kt1) - kt1.Length)) / 2
@@ -297,7 +297,7 @@ Public Class Form11
                             End If
                         End If
                     Next
-                    If kt1.IndexOf("√") > 0 Then
+                    If kt1.IndexOf("√") >= 0 Then
                         g.DrawLine(pen1b, hmin + ks, yy - 11, hmin + ks + 15 * hmax - 7, yy - 11)
                     End If
 
@@ -432,6 +432,8 @@ Public Class Form11
             End If
             st = st.Remove(0, 1)
         Next sr
+        g3.Dispose()
+        img3.Dispose()
     End Sub
     ''' <summary>
     ''' Captures the form and scales it to 75 %. For example, a 912x550 client area becomes 684x412,
@@ -449,10 +451,13 @@ Public Class Form11
         Dim bmpImage As New Bitmap(stw, sth)
         Dim g As Graphics = Graphics.FromImage(bmpImage)
         g.DrawImage(memoryImage, 10, 10, stw, sth)
+        g.Dispose()
+        memoryImage.Dispose()
         '変更したものをmemoryImageに設定する
         memoryImage = bmpImage
         Form93.Show()
-        Form93.PictureBox1.Image = memoryImage
+        ' Form93 keeps its own copy, since memoryImage is disposed below.
+        Form93.PictureBox1.Image = New Bitmap(memoryImage)
         'PrintDocumentオブジェクトの作成
         Dim pd As New System.Drawing.Printing.PrintDocument()
         '印刷するときに呼び出されるイベントハンドラの追加
@@ -834,12 +839,12 @@ Public Class Form11
         gi.FillRectangle(Brushes.White, 0, 0, PictureBox1.Width, PictureBox1.Height)
         PictureBox1.Image = canvas
         If shokihandan1 Then
-            For test As Integer = 1 To testlabel.Length - 1
+            For test As Integer = 0 To testlabel.Length - 1
                 Me.Controls.Remove(testlabel(test))
             Next test
         End If
         If shokihandan3 Then
-            For test As Integer = 1 To tlabel.Length - 1
+            For test As Integer = 0 To tlabel.Length - 1
                 Me.Controls.Remove(tlabel(test))
             Next test
         End If
@@ -995,7 +1000,7 @@ Public Class Form11
 
         Form93.Close()
         Form93.Show()
-        Form93.PictureBox1.Image = img
+        Form93.PictureBox1.Image = New Bitmap(img)
     End Sub
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim s1 As String = ""
@@ -1246,7 +1251,7 @@ Public Class Form11
         Next
         Form94.Close()
         Form94.Show()
-        Form94.PictureBox1.Image = img
+        Form94.PictureBox1.Image = New Bitmap(img)
     End Sub
     ''' <summary>
     ''' Draws one 40x30 box per student, 20 boxes per row. Positions 1..20 are at y 80 and 21..40 at

@@ -230,7 +230,7 @@ Public Class Form21
                 g.DrawString(naka, fnt, Brushes.Black, xx + hinyo + 3, yy)
                 hinyo = hinyo + naka.Length * 16
                 kabu = kabu + naka.Length
-                g.DrawArc(pen1b, hinyo - naka.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                g.DrawArc(pen1b, xx + hinyo - naka.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
             ElseIf Microsoft.VisualBasic.Left(st, 1) = "£" Then   'イタリック
                 st = st.Remove(0, 1) & "   "
                 siki = st.IndexOf("£")
@@ -242,8 +242,8 @@ Public Class Form21
                 st = st.Remove(0, siki) & kuu
                 g.DrawString(naka, fnti, Brushes.Black, xx + hinyo + 3, yy)
                 If naka.Length = LenB(naka) Then
-                    hinyo = hinyo + (naka.Length * 32)
-                    kabu = kabu + naka.Length
+                    hinyo = hinyo + (naka.Length * 14)
+                    kabu = kabu + naka.Length / 2
                 Else
                     ' LenB minus Length counts the two-byte characters. Those advance 32 px each
                     ' and the rest 14 px. Example: two ASCII letters plus one full-width character
@@ -335,7 +335,7 @@ Public Class Form21
                                 End If
                             End If
                         Next p
-                        If hata1.IndexOf("√") > 0 Then
+                        If hata1.IndexOf("√") >= 0 Then
                             g.DrawLine(pen1b, yama + hch, yy - 11, yama + hch + (15 * lab) - 7, yy - 11)
                         End If
 
@@ -492,6 +492,8 @@ Public Class Form21
             st = st.Remove(0, 1)
         Next lll
 
+        g5.Dispose()
+        img5.Dispose()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -1245,8 +1247,8 @@ Public Class Form21
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 
 
-        ' img is one shared page, and every print handler clears all of it first, so sheets never
-        ' mix.
+        ' img is one shared page, and every print handler clears all of it first and hands each
+        ' window its own copy, so sheets never mix.
         g.FillRectangle(Brushes.White, 0, 0, 1300, 1935)
         gyou2(0, 0, "問", 2)
 
@@ -1259,15 +1261,16 @@ Public Class Form21
         Dim st As String
         Dim ka_s, ka_h As Integer
 
-        ka_s = Integer.Parse(ComboBox1.Text)
-        ' FindStringExact returns -1 when the text matches no list entry, so a value that parses
-        ' but is not offered, such as 4 as a start, is refused. Exiting here leaves img partly
+        Integer.TryParse(ComboBox1.Text, ka_s)
+        ' TryParse leaves 0 for blank or non-numeric text, and FindStringExact returns -1 when the
+        ' text matches no list entry, so such text or a value not offered, such as 4 as a start,
+        ' is refused. Exiting here leaves img partly
         ' drawn and Form93 unchanged.
         If ComboBox1.FindStringExact(ComboBox1.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox2.Text)
+        Integer.TryParse(ComboBox2.Text, ka_h)
         If ComboBox2.FindStringExact(ComboBox2.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
@@ -1276,12 +1279,12 @@ Public Class Form21
         ' False, False makes a question sheet. Counts still print when 有 is chosen, because
         ' Dosugraph reads RadioButton1 itself.
         Call Me.Dosugraph(200, 400, ka_s, ka_h, False, False)
-        ka_s = Integer.Parse(ComboBox3.Text)
+        Integer.TryParse(ComboBox3.Text, ka_s)
         If ComboBox3.FindStringExact(ComboBox3.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox4.Text)
+        Integer.TryParse(ComboBox4.Text, ka_h)
         If ComboBox4.FindStringExact(ComboBox4.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
@@ -1293,7 +1296,7 @@ Public Class Form21
         ' then shown with the fresh page.
         Form93.Close()
         Form93.Show()
-        Form93.PictureBox1.Image = img
+        Form93.PictureBox1.Image = New Bitmap(img)
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
@@ -1310,12 +1313,12 @@ Public Class Form21
         Dim st As String
         Dim ka_s, ka_h As Integer
 
-        ka_s = Integer.Parse(ComboBox1.Text)
+        Integer.TryParse(ComboBox1.Text, ka_s)
         If ComboBox1.FindStringExact(ComboBox1.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox2.Text)
+        Integer.TryParse(ComboBox2.Text, ka_h)
         If ComboBox2.FindStringExact(ComboBox2.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
@@ -1323,13 +1326,13 @@ Public Class Form21
         gyou2(30, 400, "(1)", 5)
         ' True, True makes an answer sheet with the counts, total and bars.
         Call Me.Dosugraph(200, 400, ka_s, ka_h, True, True)
-        ka_s = Integer.Parse(ComboBox3.Text)
+        Integer.TryParse(ComboBox3.Text, ka_s)
         If ComboBox3.FindStringExact(ComboBox3.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
 
-        ka_h = Integer.Parse(ComboBox4.Text)
+        Integer.TryParse(ComboBox4.Text, ka_h)
         If ComboBox4.FindStringExact(ComboBox4.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
@@ -1339,7 +1342,7 @@ Public Class Form21
 
         Form94.Close()
         Form94.Show()
-        Form94.PictureBox1.Image = img
+        Form94.PictureBox1.Image = New Bitmap(img)
     End Sub
     ''' <summary>
     ''' Draws record su as a boxed value, 20 per row at 50 px spacing from x 150, with rows 50 px
@@ -1751,12 +1754,12 @@ Public Class Form21
         Dim st As String
         Dim ka_s, ka_h As Integer
 
-        ka_s = Integer.Parse(ComboBox1.Text)
+        Integer.TryParse(ComboBox1.Text, ka_s)
         If ComboBox1.FindStringExact(ComboBox1.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox2.Text)
+        Integer.TryParse(ComboBox2.Text, ka_h)
         If ComboBox2.FindStringExact(ComboBox2.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
@@ -1764,12 +1767,12 @@ Public Class Form21
         gyou2(30, 400, "(1)", 5)
         ' Both parts are relative/cumulative tables, and False leaves the answers blank.
         Call Me.Ruiseki(200, 400, ka_s, ka_h, False)
-        ka_s = Integer.Parse(ComboBox3.Text)
+        Integer.TryParse(ComboBox3.Text, ka_s)
         If ComboBox3.FindStringExact(ComboBox3.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox4.Text)
+        Integer.TryParse(ComboBox4.Text, ka_h)
         If ComboBox4.FindStringExact(ComboBox4.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
@@ -1778,7 +1781,7 @@ Public Class Form21
         Call Me.Ruiseki(200, 1150, ka_s, ka_h, False)
         Form93.Close()
         Form93.Show()
-        Form93.PictureBox1.Image = img
+        Form93.PictureBox1.Image = New Bitmap(img)
     End Sub
 
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
@@ -1795,24 +1798,24 @@ Public Class Form21
         Dim st As String
         Dim ka_s, ka_h As Integer
 
-        ka_s = Integer.Parse(ComboBox1.Text)
+        Integer.TryParse(ComboBox1.Text, ka_s)
         If ComboBox1.FindStringExact(ComboBox1.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox2.Text)
+        Integer.TryParse(ComboBox2.Text, ka_h)
         If ComboBox2.FindStringExact(ComboBox2.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
         gyou2(30, 400, "(1)", 5)
         Call Me.Ruiseki(200, 400, ka_s, ka_h, True)
-        ka_s = Integer.Parse(ComboBox3.Text)
+        Integer.TryParse(ComboBox3.Text, ka_s)
         If ComboBox3.FindStringExact(ComboBox3.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox4.Text)
+        Integer.TryParse(ComboBox4.Text, ka_h)
         If ComboBox4.FindStringExact(ComboBox4.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
@@ -1821,7 +1824,7 @@ Public Class Form21
         Call Me.Ruiseki(200, 1150, ka_s, ka_h, True)
         Form94.Close()
         Form94.Show()
-        Form94.PictureBox1.Image = img
+        Form94.PictureBox1.Image = New Bitmap(img)
     End Sub
 
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
@@ -1837,24 +1840,24 @@ Public Class Form21
         Dim st As String
         Dim ka_s, ka_h As Integer
 
-        ka_s = Integer.Parse(ComboBox1.Text)
+        Integer.TryParse(ComboBox1.Text, ka_s)
         If ComboBox1.FindStringExact(ComboBox1.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox2.Text)
+        Integer.TryParse(ComboBox2.Text, ka_h)
         If ComboBox2.FindStringExact(ComboBox2.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
         gyou2(30, 400, "(1)", 5)
         Call Me.Dosugraph(200, 400, ka_s, ka_h, False, False)
-        ka_s = Integer.Parse(ComboBox3.Text)
+        Integer.TryParse(ComboBox3.Text, ka_s)
         If ComboBox3.FindStringExact(ComboBox3.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox4.Text)
+        Integer.TryParse(ComboBox4.Text, ka_h)
         If ComboBox4.FindStringExact(ComboBox4.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
@@ -1864,7 +1867,7 @@ Public Class Form21
         Call Me.Ruiseki(200, 1150, ka_s, ka_h, False)
         Form93.Close()
         Form93.Show()
-        Form93.PictureBox1.Image = img
+        Form93.PictureBox1.Image = New Bitmap(img)
     End Sub
 
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
@@ -1881,24 +1884,24 @@ Public Class Form21
         Dim st As String
         Dim ka_s, ka_h As Integer
 
-        ka_s = Integer.Parse(ComboBox1.Text)
+        Integer.TryParse(ComboBox1.Text, ka_s)
         If ComboBox1.FindStringExact(ComboBox1.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox2.Text)
+        Integer.TryParse(ComboBox2.Text, ka_h)
         If ComboBox2.FindStringExact(ComboBox2.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
         gyou2(30, 400, "(1)", 5)
         Call Me.Dosugraph(200, 400, ka_s, ka_h, True, True)
-        ka_s = Integer.Parse(ComboBox3.Text)
+        Integer.TryParse(ComboBox3.Text, ka_s)
         If ComboBox3.FindStringExact(ComboBox3.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
         End If
-        ka_h = Integer.Parse(ComboBox4.Text)
+        Integer.TryParse(ComboBox4.Text, ka_h)
         If ComboBox4.FindStringExact(ComboBox4.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub
@@ -1907,7 +1910,7 @@ Public Class Form21
         Call Me.Ruiseki(200, 1150, ka_s, ka_h, True)
         Form94.Close()
         Form94.Show()
-        Form94.PictureBox1.Image = img
+        Form94.PictureBox1.Image = New Bitmap(img)
     End Sub
     ''' <summary>
     ''' Same as sourui2, but it fills aud2label, aulabel and aud3label. Button4 removes these using
@@ -2092,8 +2095,8 @@ Public Class Form21
     End Sub
     ''' <summary>
     ''' Reads the first line of data\TEST5.txt as UTF-8: title, record count, unit, then the
-    ''' records. The loop copies fields 3 to num + 3 into data(1) to data(num + 1), so the line
-    ''' needs at least num + 4 comma-separated fields. Fewer fields raise an exception, which the
+    ''' records. The loop copies fields 3 to num + 2 into data(1) to data(num), so the line
+    ''' needs at least num + 3 comma-separated fields. Fewer fields raise an exception, which the
     ''' Catch handles.
     ''' </summary>
     Sub yobi()
@@ -2126,7 +2129,7 @@ Public Class Form21
 
             tani = da(2)
 
-            For i = 3 To num + 3
+            For i = 3 To num + 2
                 data(i - 2) = da(i)
             Next
             yobiok = True

@@ -253,7 +253,7 @@ Public Class Form31
                 g.DrawString(joug, fnt, Brushes.Black, xx + x + 3, yy)
                 x += joug.Length * 16
                 rx += joug.Length
-                g.DrawArc(pen1b, x - joug.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                g.DrawArc(pen1b, xx + x - joug.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
             ElseIf Strings.Left(st, 1) = "£" Then
                 st = st.Remove(0, 1) & "   "
                 i = st.IndexOf("£")
@@ -265,8 +265,8 @@ Public Class Form31
                 st = st.Remove(0, i) + bl
                 g.DrawString(joug, fnti, Brushes.Black, xx + x + 3, yy)
                 If joug.Length = LenB(joug) Then
-                    x += joug.Length * 32
-                    rx += joug.Length
+                    x += joug.Length * 14
+                    rx += joug.Length / 2
                 Else
                     x += (LenB(joug) - joug.Length) * 32 + (joug.Length - (LenB(joug) - joug.Length)) * 14
                     rx += (LenB(joug) - joug.Length) + (joug.Length - (LenB(joug) - joug.Length)) / 2
@@ -359,7 +359,7 @@ Public Class Form31
                                 End If
                             End If
                         Next
-                        If jous.IndexOf("√") > 0 Then
+                        If jous.IndexOf("√") >= 0 Then
                             g.DrawLine(pen1b, rootx + nagasa, yy - 11, rootx + nagasa + 15 * rootn - 7, yy - 11)
                         End If
                         For i = 0 To sr.Length - 1
@@ -518,6 +518,8 @@ Public Class Form31
             ' Consumes the character handled in this pass.
             st = st.Remove(0, 1)
         Next
+        g0.Dispose()
+        img0.Dispose()
     End Sub
     Public Sub yobi()
         Dim reader As System.IO.StreamReader = Nothing
@@ -543,9 +545,9 @@ Public Class Form31
                 num = 105
             End If
             tani = h(2)
-            ' Reads h(3)..h(num+3) into data(1)..data(num+1). The line needs at least num + 4
-            ' fields, and num must be at most 104; otherwise an exception lands in the Catch.
-            For i = 3 To num + 3
+            ' Reads h(3)..h(num+2) into data(1)..data(num). The line needs at least num + 3
+            ' fields, and num must be at most 105; otherwise an exception lands in the Catch.
+            For i = 3 To num + 2
                 data(i - 2) = h(i)
             Next
             yobiok = True
@@ -883,8 +885,8 @@ Public Class Form31
             g2.DrawString((haba * i2 + kaisi - haba).ToString(), fnt10, Brushes.Black, ix + i2 * gxmax, 355)
         Next
         For i2 = 1 To rxmax + 1
-            ' Gridline i2 is drawn at the pixel height of relative frequency i2/100, that is, of
-            ' count i2*gokei/100.
+            ' Gridline i2 and its label are drawn at the pixel height of relative frequency i2/100,
+            ' that is, of count i2*gokei/100.
             sy1 = 350 - i2 * sx * gokei / 100
             g2.DrawLine(pen2, 50, sy1, 450, sy1)
         Next
@@ -892,9 +894,9 @@ Public Class Form31
         For i2 = 2 To rxmax + 1 Step 2
             ' Pads one-decimal labels. For example, 10/100 prints "0.1", which becomes "0.10".
             If (i2 / 100).ToString().Length = 3 Then
-                g2.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 20, 350 - i2 * sx - 5)
+                g2.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 20, 350 - i2 * sx * gokei / 100 - 5)
             Else
-                g2.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 20, 350 - i2 * sx - 5)
+                g2.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 20, 350 - i2 * sx * gokei / 100 - 5)
             End If
         Next
         For i2 = 0 To kai
@@ -924,9 +926,9 @@ Public Class Form31
         For i2 = 0 To kai
             sx1 = ix + i2 * gxmax + 5 + gxmax / 2
             sx2 = ix + (i2 + 1) * gxmax + 5 + gxmax / 2
-            ' At 3 px per person, a total of 100 reaches the 300 px top line labelled 1.0.
-            sy1 = 350 - ruisekikaisu(i2) * 3
-            sy2 = 350 - ruisekikaisu(i2 + 1) * 3
+            ' 300 px per whole, so the total reaches the top line labelled 1.0.
+            sy1 = 350 - ruisekikaisu(i2) * 300 / gokei
+            sy2 = 350 - ruisekikaisu(i2 + 1) * 300 / gokei
             g3.DrawLine(pen3, sx1, sy1, sx2, sy2)
         Next
         g3.DrawRectangle(pen1, 50, 50, 400, 300)
@@ -963,11 +965,11 @@ Public Class Form31
 
         '初期配列定数
         Dim dosu(20) As Integer
-        ' dosu is fixed at indices 0..20, and the graphs read dosu(kai + 1), so kai must stay at
-        ' or below 19.
+        ' The graphs read dosu(kai + 1), so dosu is sized to kai + 1 once kai is known.
         Dim kai, gxmax, sx, gyy As Integer
         kai = kmax - kaisi
         kai = kai / haba + 2
+        ReDim dosu(kai + 1)
         gyy = 420
 
         Dim tmp1, tmp2, tmp3, tmp4 As Integer
@@ -1097,7 +1099,7 @@ Public Class Form31
             g.DrawString("1", fnt, Brushes.Black, 255 + dtx, 95 + dty + 40 * (kai - 2))
             g.DrawString("計 " & bunsi.ToString(), fnt16, Brushes.Black, 950 + dtx, 95 + dty + 40 * (kai - 2))
             ' Mean = kage2 + bunsi/ruisekimax.
-            g.DrawString((bunsi / ruisekimax + kage2).ToString() & "点", fnt1, Brushes.Black, 1100 + dtx, 95 + dty + 40 * (kai))
+            g.DrawString((bunsi / ruisekimax + kage2).ToString() & tani, fnt1, Brushes.Black, 1100 + dtx, 95 + dty + 40 * (kai))
         End If
         g.DrawString(ruisekimax.ToString(), fnt, Brushes.Black, 145 + dtx, 95 + dty + 40 * (kai - 2))
         g.DrawString("平均 ", fnt1, Brushes.Black, 1030 + dtx, 95 + dty + 40 * (kai))
@@ -1195,13 +1197,13 @@ Public Class Form31
             g.DrawString((haba * i2 + kaisi - haba).ToString(), fnt10, Brushes.Black, ix + i2 * gxmax + dtx, 455 + dty)
         Next
         For i2 = 1 To rxmax + 1
-            g.DrawLine(pen2, 50 + dtx, 450 - i2 * sx + dty, 550 + dtx, 450 - i2 * sx + dty)
+            g.DrawLine(pen2, 50 + dtx, 450 - i2 * sx * ruisekimax \ 100 + dty, 550 + dtx, 450 - i2 * sx * ruisekimax \ 100 + dty)
         Next
         For i2 = 2 To rxmax + 1 Step 2
             If (i2 / 100).ToString().Length = 3 Then
-                g.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 19 + dtx, 450 - i2 * sx - 5 + dty)
+                g.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 19 + dtx, 450 - i2 * sx * ruisekimax / 100 - 5 + dty)
             Else
-                g.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 19 + dtx, 450 - i2 * sx - 5 + dty)
+                g.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 19 + dtx, 450 - i2 * sx * ruisekimax / 100 - 5 + dty)
             End If
         Next
         g.DrawString("0", fnt10, Brushes.Black, 36 + dtx, 445 + dty)
@@ -1220,8 +1222,8 @@ Public Class Form31
 
         '累積相対度数のグラフ
         dtx = 670 : dty = 1350
-        ' 38 px per 0.1 with half-step lines at 19 px. A point sits 3.8 px up per person, so a
-        ' total of 100 reaches the line labelled 1.0.
+        ' 38 px per 0.1 with half-step lines at 19 px. A point sits 380 px up per whole, so the
+        ' total reaches the line labelled 1.0.
         gj = 10 : banngoh = 38 : banngoh1 = banngoh / 2
 
         g.DrawString("累積相対度数のグラフ", fnt1, Brushes.Black, 20 + dtx, 5 + dty)
@@ -1238,7 +1240,7 @@ Public Class Form31
             ' Half-step lines fall midway between the labelled tenths.
             g.DrawLine(pen2, 50 + dtx, 450 - i2 * banngoh + dty + banngoh1, 550 + dtx, 450 - i2 * banngoh + dty + banngoh1)
         Next
-        For i2 = 1 To gj + 1
+        For i2 = 1 To gj
             ' i2 = 10 prints "1", which becomes "1.0".
             If (i2 / 10).ToString().Length = 1 Then
                 g.DrawString((i2 / 10).ToString() & ".0", fnt10, Brushes.Black, 23 + dtx, 450 - i2 * banngoh - 5 + dty)
@@ -1258,10 +1260,10 @@ Public Class Form31
             g.DrawLine(pen2, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty - 400, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty + 2)
             If kotapri = True Then
                 j1 = ix + i2 * gxmax + 5 + dtx + gxmax / 2
-                k1 = 450 - tmp2 * banngoh / 10 + dty
+                k1 = 450 - tmp2 * banngoh * 10 / ruisekimax + dty
                 g.FillEllipse(Brushes.Black, j1 - 3, k1 - 3, 6, 6)
                 l1 = ix + (i2 + 1) * gxmax + 5 + dtx + gxmax / 2
-                m1 = 450 - tmp1 * banngoh / 10 + dty
+                m1 = 450 - tmp1 * banngoh * 10 / ruisekimax + dty
                 g.DrawLine(pen2b, j1, k1, l1, m1)
             End If
         Next
@@ -1277,8 +1279,9 @@ Public Class Form31
         ' Closing disposes the default instance, so Show brings up a fresh window.
         Form93.Close()
         Form93.Show()
-        ' The PictureBox gets the shared img, and the next print button redraws that same bitmap.
-        Form93.PictureBox1.Image = img
+        ' The PictureBox gets its own copy of img, so the next print button's redraw leaves it as
+        ' it is.
+        Form93.PictureBox1.Image = New Bitmap(img)
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
@@ -1290,14 +1293,14 @@ Public Class Form31
         End If
         Form93.Close()
         Form93.Show()
-        Form93.PictureBox1.Image = img
+        Form93.PictureBox1.Image = New Bitmap(img)
     End Sub
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         g.FillRectangle(Brushes.White, 0, 0, 1300, 1935)
         Dosuall(8, 2, True, True)
         Form94.Close()
         Form94.Show()
-        Form94.PictureBox1.Image = img
+        Form94.PictureBox1.Image = New Bitmap(img)
     End Sub
     ''' <summary>
     ''' Answer sheets always fill the whole table and go to Form94; problem sheets go to Form93.
@@ -1307,7 +1310,7 @@ Public Class Form31
         Dosuall(7, 2, True, True)
         Form94.Close()
         Form94.Show()
-        Form94.PictureBox1.Image = img
+        Form94.PictureBox1.Image = New Bitmap(img)
     End Sub
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         g.FillRectangle(Brushes.White, 0, 0, 1300, 1935)
@@ -1318,14 +1321,14 @@ Public Class Form31
         End If
         Form93.Close()
         Form93.Show()
-        Form93.PictureBox1.Image = img
+        Form93.PictureBox1.Image = New Bitmap(img)
     End Sub
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         g.FillRectangle(Brushes.White, 0, 0, 1300, 1935)
         Dosuall(4, 3, True, True)
         Form94.Close()
         Form94.Show()
-        Form94.PictureBox1.Image = img
+        Form94.PictureBox1.Image = New Bitmap(img)
     End Sub
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         g.FillRectangle(Brushes.White, 0, 0, 1300, 1935)
@@ -1336,14 +1339,14 @@ Public Class Form31
         End If
         Form93.Close()
         Form93.Show()
-        Form93.PictureBox1.Image = img
+        Form93.PictureBox1.Image = New Bitmap(img)
     End Sub
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         g.FillRectangle(Brushes.White, 0, 0, 1300, 1935)
         Dosuall(5, 3, True, True)
         Form94.Close()
         Form94.Show()
-        Form94.PictureBox1.Image = img
+        Form94.PictureBox1.Image = New Bitmap(img)
     End Sub
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         g.FillRectangle(Brushes.White, 0, 0, 1300, 1935)
@@ -1354,14 +1357,14 @@ Public Class Form31
         End If
         Form93.Close()
         Form93.Show()
-        Form93.PictureBox1.Image = img
+        Form93.PictureBox1.Image = New Bitmap(img)
     End Sub
     Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         g.FillRectangle(Brushes.White, 0, 0, 1300, 1935)
         Dosuall(6, 3, True, True)
         Form94.Close()
         Form94.Show()
-        Form94.PictureBox1.Image = img
+        Form94.PictureBox1.Image = New Bitmap(img)
     End Sub
 
     ''' <summary>
@@ -1549,9 +1552,9 @@ Public Class Form31
         g2.DrawString("0", fnt10, Brushes.Black, 37, 345)
         For i2 = 2 To rxmax + 1 Step 2
             If (i2 / 100).ToString().Length = 3 Then
-                g2.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 20, 350 - i2 * sx - 5)
+                g2.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 20, 350 - i2 * sx * gokei / 100 - 5)
             Else
-                g2.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 20, 350 - i2 * sx - 5)
+                g2.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 20, 350 - i2 * sx * gokei / 100 - 5)
             End If
         Next
         For i2 = 0 To kai
@@ -1581,8 +1584,8 @@ Public Class Form31
         For i2 = 0 To kai
             sx1 = ix + i2 * gxmax + 5 + gxmax / 2
             sx2 = ix + (i2 + 1) * gxmax + 5 + gxmax / 2
-            sy1 = 350 - ruisekikaisu(i2) * 3
-            sy2 = 350 - ruisekikaisu(i2 + 1) * 3
+            sy1 = 350 - ruisekikaisu(i2) * 300 / gokei
+            sy2 = 350 - ruisekikaisu(i2 + 1) * 300 / gokei
             g3.DrawLine(pen3, sx1, sy1, sx2, sy2)
         Next
         g3.DrawRectangle(pen1, 50, 50, 400, 300)
@@ -1777,9 +1780,9 @@ Public Class Form31
         g2.DrawString("0", fnt10, Brushes.Black, 37, 345)
         For i2 = 2 To rxmax + 1 Step 2
             If (i2 / 100).ToString().Length = 3 Then
-                g2.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 20, 350 - i2 * sx - 5)
+                g2.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 20, 350 - i2 * sx * gokei / 100 - 5)
             Else
-                g2.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 20, 350 - i2 * sx - 5)
+                g2.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 20, 350 - i2 * sx * gokei / 100 - 5)
             End If
         Next
         For i2 = 0 To kai
@@ -1809,8 +1812,8 @@ Public Class Form31
         For i2 = 0 To kai
             sx1 = ix + i2 * gxmax + 5 + gxmax / 2
             sx2 = ix + (i2 + 1) * gxmax + 5 + gxmax / 2
-            sy1 = 350 - ruisekikaisu(i2) * 3
-            sy2 = 350 - ruisekikaisu(i2 + 1) * 3
+            sy1 = 350 - ruisekikaisu(i2) * 300 / gokei
+            sy2 = 350 - ruisekikaisu(i2 + 1) * 300 / gokei
             g3.DrawLine(pen3, sx1, sy1, sx2, sy2)
         Next
         g3.DrawRectangle(pen1, 50, 50, 400, 300)
@@ -1856,7 +1859,7 @@ Public Class Form31
     ''' </summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim t As Integer
-        For t = 1 To num
+        For t = 0 To num
             Me.Controls.Remove(testlabel(t))
         Next
         For t = 0 To kk2 + 1
@@ -2081,9 +2084,9 @@ Public Class Form31
         g2.DrawString("0", fnt10, Brushes.Black, 37, 345)
         For i2 = 2 To rxmax + 1 Step 2
             If (i2 / 100).ToString().Length = 3 Then
-                g2.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 20, 350 - i2 * sx - 5)
+                g2.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 20, 350 - i2 * sx * gokei / 100 - 5)
             Else
-                g2.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 20, 350 - i2 * sx - 5)
+                g2.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 20, 350 - i2 * sx * gokei / 100 - 5)
             End If
         Next
         For i2 = 0 To kai
@@ -2113,8 +2116,8 @@ Public Class Form31
         For i2 = 0 To kai
             sx1 = ix + i2 * gxmax + 5 + gxmax / 2
             sx2 = ix + (i2 + 1) * gxmax + 5 + gxmax / 2
-            sy1 = 350 - ruisekikaisu(i2) * 3
-            sy2 = 350 - ruisekikaisu(i2 + 1) * 3
+            sy1 = 350 - ruisekikaisu(i2) * 300 / gokei
+            sy2 = 350 - ruisekikaisu(i2 + 1) * 300 / gokei
             g3.DrawLine(pen3, sx1, sy1, sx2, sy2)
         Next
         g3.DrawRectangle(pen1, 50, 50, 400, 300)
@@ -2310,9 +2313,9 @@ Public Class Form31
         g2.DrawString("0", fnt10, Brushes.Black, 37, 345)
         For i2 = 2 To rxmax + 1 Step 2
             If (i2 / 100).ToString().Length = 3 Then
-                g2.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 20, 350 - i2 * sx - 5)
+                g2.DrawString((i2 / 100).ToString() & "0", fnt10, Brushes.Black, 20, 350 - i2 * sx * gokei / 100 - 5)
             Else
-                g2.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 20, 350 - i2 * sx - 5)
+                g2.DrawString((i2 / 100).ToString(), fnt10, Brushes.Black, 20, 350 - i2 * sx * gokei / 100 - 5)
             End If
         Next
         For i2 = 0 To kai
@@ -2342,8 +2345,8 @@ Public Class Form31
         For i2 = 0 To kai
             sx1 = ix + i2 * gxmax + 5 + gxmax / 2
             sx2 = ix + (i2 + 1) * gxmax + 5 + gxmax / 2
-            sy1 = 350 - ruisekikaisu(i2) * 3
-            sy2 = 350 - ruisekikaisu(i2 + 1) * 3
+            sy1 = 350 - ruisekikaisu(i2) * 300 / gokei
+            sy2 = 350 - ruisekikaisu(i2 + 1) * 300 / gokei
             g3.DrawLine(pen3, sx1, sy1, sx2, sy2)
         Next
         g3.DrawRectangle(pen1, 50, 50, 400, 300)

@@ -294,7 +294,7 @@ Public Class Form41
 
                 dx = dx + rad.Length * 16
                 syou = syou + rad.Length
-                g.DrawArc(pen1b, dx - rad.Length * 8 - 8, yy - 2, 24, 10, 180 + 5, 180 - 10)
+                g.DrawArc(pen1b, xx + dx - rad.Length * 8 - 8, yy - 2, 24, 10, 180 + 5, 180 - 10)
                 '-----------------------------
             ElseIf Strings.Left(st, 1) = "£" Then
                 ' "1"
@@ -314,8 +314,8 @@ Public Class Form41
                 g.DrawString(rad, fnti, Brushes.Black, xx + dx + 3, yy)
 
                 If rad.Length = LenB(rad) Then
-                    dx = dx + rad.Length * 32
-                    syou = syou + rad.Length
+                    dx = dx + rad.Length * 14
+                    syou = syou + rad.Length / 2
                 Else
                     ' LenB − Length is the number of full-width characters in the span. These
                     ' advance 32 px and the rest advance 14. A span of two kanji and two digits
@@ -441,7 +441,7 @@ Public Class Form41
                             End If
                         Next
 
-                        If yy1.IndexOf("√") > 0 Then
+                        If yy1.IndexOf("√") >= 0 Then
                             g.DrawLine(pen1b, lins1 + k, yy - 11, lins1 + k + 15 * lins2 - 7, yy - 11)
                         End If
 
@@ -636,6 +636,8 @@ Public Class Form41
 
         Next
 
+        g4.Dispose()
+        img4.Dispose()
     End Sub
     ''' <summary>
     ''' The caption doubles as the toggle state, so both captions here must match exactly. The loop
@@ -694,20 +696,22 @@ Public Class Form41
     End Sub
     ''' <summary>
     ''' Buttons 1–15 and Label3 are hidden during the capture so the printout leaves them out, then
-    ''' shown again.
+    ''' the buttons that were shown are shown again.
     ''' </summary>
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         '画面印刷
         Dim i As Integer
+        Dim mieta(15) As Boolean
         Label3.Hide()
         Button9.BackColor = Color.White
 
         For i = 1 To 15
+            mieta(i) = Me.Controls("Button" & CStr(i)).Visible
             Me.Controls("Button" & CStr(i)).Hide()
         Next
         Call PrintForm(Me)
         For i = 1 To 15
-            Me.Controls("Button" & CStr(i)).Show()
+            Me.Controls("Button" & CStr(i)).Visible = mieta(i)
         Next
         Button13.Show()
         Label3.Show()
@@ -788,8 +792,9 @@ Public Class Form41
         ofd.InitialDirectory = filename
         'ダイアログのタイトル
         ofd.Title = "開くファイルを選択してください"
-        If ofd.ShowDialog() = DialogResult.OK Then
-
+        If ofd.ShowDialog() <> DialogResult.OK Then
+            yobiok = False
+            Exit Sub
         End If
         Try
             '読み込むファイルをセット
@@ -817,7 +822,7 @@ Public Class Form41
             End If
             ' Readings start at field 6. data is 1-based, so field 6 lands in data(1). When nums
             ' is not an integer, num falls back to 100, which still fits data's 106 slots.
-            For cnt = 6 To num + 6
+            For cnt = 6 To num + 5
                 data(cnt - 5) = dat(cnt)
             Next
             yobiok = True
@@ -861,9 +866,8 @@ Public Class Form41
             ' Try.
             da(i) = Single.Parse(data(i))
         Next
-        ' Max scans the whole of da, not just 1..num. da(0) is never written, so kmax is never
-        ' below 0.
-        kmax = da.Max
+        ' Max scans only the readings da(1) to da(num).
+        kmax = da.Skip(1).Take(num).Max
         ' Because kmin starts at 100, only readings below 100 can lower it.
         kmin = 100
         For i = 1 To num
@@ -1665,7 +1669,7 @@ Public Class Form41
         adx = 600
         ady = ady + 80
 
-        kmax = da.Max
+        kmax = da.Skip(1).Take(num).Max
 
         kmin = 100
         For i = 1 To num
@@ -1777,7 +1781,7 @@ Public Class Form41
         ' drawn img.
         Form93.Close()
         Form93.Show()
-        Form93.PictureBox1.Image = img
+        Form93.PictureBox1.Image = New Bitmap(img)
     End Sub
     ''' <summary>
     ''' Answer sheet: every column and every answer is drawn.
@@ -1787,7 +1791,7 @@ Public Class Form41
         Insatu(True, True, True, True, True, True)
         Form94.Close()
         Form94.Show()
-        Form94.PictureBox1.Image = img
+        Form94.PictureBox1.Image = New Bitmap(img)
     End Sub
     ''' <summary>
     ''' Returns to the start state, where only Button1 and this button are visible.
@@ -2415,7 +2419,7 @@ Public Class Form41
     End Sub
     ''' <summary>
     ''' Selection sort. Each pass finds the largest remaining value, copies it into the next slot of
-    ''' asort and marks the source slot -50. Exit For takes one copy per pass, so duplicate readings
+    ''' asort and marks the source slot minus infinity. Exit For takes one copy per pass, so duplicate readings
     ''' each get a pass of their own.
     ''' </summary>
     Sub sort()
@@ -2438,9 +2442,9 @@ Public Class Form41
         Next
 
         Do
-            ' The -40 start and the -50 marker rely on every reading being above -40. A marked
-            ' slot can then never be chosen again.
-            kmax = -40
+            ' No reading is below minus infinity, the start and the marker, so a marked slot can
+            ' never be chosen again.
+            kmax = Single.NegativeInfinity
 
             '最大値探し
             For i = 1 To num
@@ -2454,7 +2458,7 @@ Public Class Form41
                 If asort3(i) = kmax Then
                     asort(kt) = asort3(i)
                     kt = kt + 1
-                    asort3(i) = -50
+                    asort3(i) = Single.NegativeInfinity
                     Exit For
                 End If
             Next
@@ -2504,7 +2508,7 @@ Public Class Form41
 
         'Landscape(横向き)にするには以下の一文が必要。
         '(pd.DefaultPageSettings.PaperSize.Width < pd.DefaultPageSettings.PaperSize.Height)がTrueのときのデフォルト値はFalse。
-        pd.DefaultPageSettings.Landscape = Not pd.DefaultPageSettings.Landscape
+        pd.DefaultPageSettings.Landscape = True
 
         '印刷ページが必要になったときに発生するイベントハンドラを追加
         AddHandler pd.PrintPage, New PrintPageEventHandler(AddressOf PrintDocument1_PrintPage)

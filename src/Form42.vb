@@ -29,7 +29,7 @@ Public Class Form42
         ' Each round takes the largest value left, so ba fills from largest to smallest. Exit For
         ' takes only the first match, so equal values each get their own round.
         Do
-            max = -40
+            max = Single.NegativeInfinity
             For n = 1 To num
                 If max < da(n) Then
                     max = da(n)
@@ -39,9 +39,9 @@ Public Class Form42
                 If da(p) = max Then
                     ba(mm) = da(p)
                     mm = mm + 1
-                    ' -50 is below the -40 starting maximum, so a slot already taken is never
-                    ' chosen again.
-                    da(p) = -50
+                    ' No reading is below minus infinity, so a slot already taken is never chosen
+                    ' again.
+                    da(p) = Single.NegativeInfinity
                     Exit For
                 End If
             Next

@@ -82,6 +82,13 @@ Public Class Form44
         ' fit in the 300-pixel-high bmp.
         g2.DrawImage(bm, 0, 0, 400, 350)
         PictureBox1.Image = bmp
+        p1A.Dispose()
+        p2A.Dispose()
+        g.Dispose()
+        bm.Dispose()
+        p3.Dispose()
+        F.Dispose()
+        g2.Dispose()
     End Sub
 
 

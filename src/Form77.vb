@@ -107,6 +107,13 @@ Public Class Form77
             g.DrawLine(pen4, x1, y1, x2, y2)
         Next
         PictureBox1.Image = bmp
+        g.Dispose()
+        pen1.Dispose()
+        pen2.Dispose()
+        pen3.Dispose()
+        pen4.Dispose()
+        pen5.Dispose()
+        fnt.Dispose()
     End Sub
 
     Private Sub PictureBox1_MouseClick(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseClick

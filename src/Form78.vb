@@ -19,8 +19,8 @@ Public Class Form78
         'PrintPageイベントハンドラの追加
         AddHandler pd.PrintPage, AddressOf pd_PrintPage
 
-        '印刷ページの向きを切り替える
-        pd.DefaultPageSettings.Landscape = Not pd.DefaultPageSettings.Landscape
+        '印刷ページを横向きにする
+        pd.DefaultPageSettings.Landscape = True
 
         'PrintDialogの作成
         '印刷するプリンタを選択するダイアログボックスを作成する

@@ -27,7 +27,14 @@ Public Class Form84
                 pd.Print()
             End If
         End If
+        pd.Dispose()
         Me.Close()
+    End Sub
+    Private Sub Form84_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        mong.Dispose()
+        fnt.Dispose()
+        fnts.Dispose()
+        monimg.Dispose()
     End Sub
     Private Sub Form84_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim msg As String

@@ -124,6 +124,10 @@ Public Class Form87
         Me.Close()
 
     End Sub
+    Private Sub Form87_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        mong.Dispose()
+        monimg.Dispose()
+    End Sub
     Private Sub PictureBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseClick
         'メッセージボックスを表示する
         Dim result As DialogResult = MessageBox.Show("クリックボードにコピーしますか？", "",

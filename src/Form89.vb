@@ -98,6 +98,13 @@ Public Class Form89
         Next
 
         PictureBox1.Image = monimg
+        mong.Dispose()
+        p1.Dispose()
+        p2.Dispose()
+        p3.Dispose()
+        p4.Dispose()
+        p5.Dispose()
+        fption.Dispose()
     End Sub
     Private Sub PictureBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseClick
         'メッセージボックスを表示する

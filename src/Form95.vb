@@ -5,11 +5,9 @@ Public Class Form95
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         Dim pd As New Printing.PrintDocument
-        ' The Landscape line below flips the printer's default instead of setting it, so a default
-        ' that is already landscape ends up portrait.
         AddHandler pd.PrintPage, AddressOf pd_PrintPage
         '横
-        pd.DefaultPageSettings.Landscape = Not (pd.DefaultPageSettings.Landscape)
+        pd.DefaultPageSettings.Landscape = True
         Dim pdi As New PrintDialog
         pdi.Document = pd
         Dim pds As New PageSetupDialog

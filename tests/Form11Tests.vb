@@ -112,7 +112,7 @@ Public Class Form11Tests
         Assert.EndsWith("平均値は　" & mean, F.Form12.Label1.Text)
         ' The sheet's answer line, drawn again with the expected mean, must not change.
         f11.Button8.PerformClick()
-        Assert.True(Sheets.Unchanged(CType(F.Form94.PictureBox1.Image, Bitmap), New Rectangle(940, 760, 360, 60), Sub() f11.gyou2(950, 770, "答え　平均値 " & mean, 46)), "sheet")
+        Assert.True(Sheets.Unchanged(CType(F.Form94.PictureBox1.Image, Bitmap), f11, New Rectangle(940, 760, 360, 60), Sub() f11.gyou2(950, 770, "答え　平均値 " & mean, 46)), "sheet")
     End Sub
 
     ' The count of score 10 is the frequency table's last column, 700 to 750, on both sheets.

@@ -45,6 +45,20 @@ Public Class Form21Tests
     End Sub
 
     <Fact>
+    Public Sub MondaiReadsAFileEndingWithItsLastRecord()
+        Dim p = IO.Path.Combine("data", "TEST5.txt")
+        Dim moto = IO.File.ReadAllText(p)
+        IO.File.WriteAllText(p, moto.TrimEnd(","c, ControlChars.Lf, ControlChars.Cr))
+        Try
+            Dim f = Hiraku()
+            f.Button1.PerformClick()
+            Assert.Equal(Kiroku().Select(Function(x) x.ToString()), f.testlabel.Skip(1).Select(Function(l) l.Text))
+        Finally
+            IO.File.WriteAllText(p, moto)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub KotobaNoKakuninOpensForm3()
         Dim f = Hiraku()
         f.Button1.PerformClick()
@@ -167,19 +181,23 @@ Public Class Form21Tests
             Assert.True(Forms.Form94.Visible)
             Assert.Equal(New Size(1300, 1935), Forms.Form94.PictureBox1.Image.Size)
             Assert.NotEqual(mondai, Gaso(Forms.Form94.PictureBox1.Image))
+            ' The question window, still open, keeps the question.
+            Assert.Equal(mondai, Gaso(Forms.Form93.PictureBox1.Image))
         Next
     End Sub
 
     <Fact>
-    Public Sub PrintRefusesAStartNotInTheList()
+    Public Sub PrintRefusesAStartNotInTheListOrBlank()
         Dim f = Hiraku()
         f.Button1.PerformClick()
-        Forms.Form93.Close()
-        f.ComboBox1.Text = "4"
-        Dialogs.Texts.Clear()
-        Dialogs.Answer()
-        f.Button6.PerformClick()
-        Assert.Equal({":入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい"}, Dialogs.Texts)
-        Assert.False(Forms.Form93.Visible)
+        For Each t In {"4", ""}
+            Forms.Form93.Close()
+            f.ComboBox1.Text = t
+            Dialogs.Texts.Clear()
+            Dialogs.Answer()
+            f.Button6.PerformClick()
+            Assert.Equal({":入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい"}, Dialogs.Texts)
+            Assert.False(Forms.Form93.Visible)
+        Next
     End Sub
 End Class

@@ -76,6 +76,32 @@ Public Class Form31Tests
         f.Form31.Close()
     End Sub
 
+    ' 40 values up to 50, the line ending with the last one: all are read, the relative frequency
+    ' labels stand by their gridlines, the cumulative line climbs to 1.0, and the sheets print.
+    <Fact>
+    Public Sub FortyValuesUpTo50AreGraphedAndPrinted()
+        Dim v = Enumerable.Repeat(20, 10).Concat(Enumerable.Repeat(15, 6)).Concat(Enumerable.Repeat(25, 6)).Concat(Enumerable.Repeat(30, 6)).Concat(Enumerable.Repeat(12, 6)).Concat(Enumerable.Repeat(35, 5)).Concat({50})
+        IO.File.Move("data/TEST4.txt", "data/TEST4.bak")
+        Try
+            IO.File.WriteAllText("data/TEST4.txt", "ソフトボール投げ,40,m," & String.Join(",", v))
+            Hiraku()
+            f.Form31.Button1.PerformClick()
+            Assert.Equal(v.Select(Function(n) n.ToString()), f.Form31.testlabel.Skip(1).Select(Function(l) l.Text))
+            f.Form31.Button2.PerformClick()
+            Dim kuro = Function(b As Bitmap, x1 As Integer, x2 As Integer) Enumerable.Range(52, 298).FirstOrDefault(Function(y) Enumerable.Range(x1, x2 - x1).Any(Function(x) b.GetPixel(x, y).R < 100 AndAlso b.GetPixel(x, y).B < 100))
+            ' With 10 of 40 in the top class, 0.10 is a quarter of the way up, not near the top.
+            Assert.InRange(kuro(f.Form31.img2, 15, 49), 201, 349)
+            Assert.InRange(kuro(f.Form31.img3, 51, 449), 52, 60)
+            f.Form31.Button5.PerformClick()
+            f.Form31.Button6.PerformClick()
+            Assert.True(f.Form94.Visible)
+        Finally
+            IO.File.Delete("data/TEST4.txt")
+            IO.File.Move("data/TEST4.bak", "data/TEST4.txt")
+            f.Form31.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ResetThenProblemGivesRandomRecords()
         Hiraku()

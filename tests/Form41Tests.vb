@@ -57,6 +57,20 @@ Public Class Form41Tests
         Assert.False(f.Button2.Visible)
     End Sub
 
+    ' A cold month whose line ends with its last reading: all are read, the maximum is the highest
+    ' reading below 0, and 統計処理 sorts one below -40.
+    <Fact>
+    Public Sub DataYobiOfAColdMonthEndingWithItsLastReading()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "form41cold.txt")
+        Dim v = Readings(Apr).Select(Function(x) -x - 30).ToArray()
+        IO.File.WriteAllText(file, "旭川,最低気温,℃,2021,4,30," & String.Join(",", v.Select(Function(x) x.ToString("0.0"))))
+        Dim f = Yobi(file)
+        Assert.Equal(v.Max, f.kmax)
+        Assert.Equal(v.Select(Function(x) x.ToString("0.0")), f.testlabel.Skip(1).Select(Function(l) l.Text))
+        f.Button2.PerformClick()
+        Assert.Equal(v.OrderBy(Function(x) x).Select(Function(x) x.ToString("0.0")), 資料整理新.My.MyProject.Forms.Form42.sdlabel.Skip(1).Select(Function(l) l.Text))
+    End Sub
+
     <Fact>
     Public Sub ToukeiShowsSortedDataTableWithTotalAndHistogram()
         Dim f = Yobi(Apr)
@@ -138,7 +152,7 @@ Public Class Form41Tests
         Assert.EndsWith("(資料直接　" & iqr & ")", f.Label18.Text)
         ' The sheet's 四分位範囲, drawn again with the expected value, must not change.
         f.Button15.PerformClick()
-        Assert.True(Sheets.Unchanged(CType(資料整理新.My.MyProject.Forms.Form94.PictureBox1.Image, Bitmap), New Rectangle(1055, 485, 240, 60), Sub() f.gyou2(1060, 495, iqr, 20)), "sheet")
+        Assert.True(Sheets.Unchanged(CType(資料整理新.My.MyProject.Forms.Form94.PictureBox1.Image, Bitmap), f, New Rectangle(1055, 485, 240, 60), Sub() f.gyou2(1060, 495, iqr, 20)), "sheet")
     End Sub
 
     ' With 29 readings the median, the 15th, is left out of both halves: Q3 is the mean of the
@@ -152,7 +166,7 @@ Public Class Form41Tests
         Assert.EndsWith("(資料直接　" & CDbl(q3 - (v(6) + v(7)) / 2).ToString() & ")", f.Label18.Text)
         f.Button15.PerformClick()
         Dim sheet = CType(資料整理新.My.MyProject.Forms.Form94.PictureBox1.Image, Bitmap)
-        Assert.True(Sheets.Unchanged(sheet, New Rectangle(665, 485, 200, 60), Sub() f.gyou2(670, 495, CDbl(q3).ToString(), 20)), "sheet")
+        Assert.True(Sheets.Unchanged(sheet, f, New Rectangle(665, 485, 200, 60), Sub() f.gyou2(670, 495, CDbl(q3).ToString(), 20)), "sheet")
         ' The sorted table's 順 half of the 29th cell holds "29", that of the struck-out 30th none.
         Dim blank = Function(x As Integer) Enumerable.Range(0, 36 * 46).All(Function(i) sheet.GetPixel(x + i Mod 36, 242 + i \ 36).ToArgb() = Color.White.ToArgb())
         Assert.False(blank(1012), "29")
