@@ -964,7 +964,7 @@ Public Class Form31
         Dim st0, st1 As String
 
         '初期配列定数
-        Dim dosu(20) As Integer
+        Dim dosu() As Integer
         ' The graphs read dosu(kai + 1), so dosu is sized to kai + 1 once kai is known.
         Dim kai, gxmax, sx, gyy As Integer
         kai = kmax - kaisi

@@ -2419,8 +2419,8 @@ Public Class Form41
     End Sub
     ''' <summary>
     ''' Selection sort. Each pass finds the largest remaining value, copies it into the next slot of
-    ''' asort and marks the source slot minus infinity. Exit For takes one copy per pass, so duplicate readings
-    ''' each get a pass of their own.
+    ''' asort and marks the source slot minus infinity. Exit For takes one copy per pass, so
+    ''' duplicate readings each get a pass of their own.
     ''' </summary>
     Sub sort()
         ' データを降順に並べ替え、
