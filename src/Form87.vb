@@ -8,7 +8,7 @@ Public Class Form87
     Dim mong As Graphics = Graphics.FromImage(monimg)
     Dim fnt As New Font("ＭＳ Ｐゴシック", 32)
     Dim fnts As New Font("ＭＳ Ｐゴシック", 16)
-    Private Sub Form86_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form87_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim tt As String
         Dim i, os, x, y, xm, er, n As Integer
         Dim r(10) As Integer
