@@ -11,9 +11,9 @@ Public Class Form89
         Dim p3 As New Pen(Color.PaleTurquoise, 2)
         Dim p4 As New Pen(Color.Red, 1)
         Dim p5 As New Pen(Color.Black, 2)
-        Dim fption As Font = New Font("MS UI Gothic ", 8)
+        Dim fnt As Font = New Font("MS UI Gothic ", 8)
         Dim t As Integer
-        Dim data(14, 7), x1, x2, x3, x4, i, region As Integer
+        Dim data(14, 7), x1, x2, x3, x4, i, sx As Integer
         Dim aj(14) As String
 
         Label1.Text = "赤い線は" & Form75.Label70.Text & "を表している。"
@@ -31,59 +31,59 @@ Public Class Form89
         Else
             PictureBox1.Width = 1379
         End If
-        region = 50
+        sx = 50
         mong.FillRectangle(Brushes.White, 0, 0, PictureBox1.Width, PictureBox1.Height)
         ' Each axis unit is 10 px, and y = 410 is the label 0. A data value is 410 minus the pixel
         ' offset, so 250 plots at label 25.
-        mong.DrawLine(p1, region, 10, region, 560)
+        mong.DrawLine(p1, sx, 10, sx, 560)
 
 
         For i = 0 To 55
-            mong.DrawLine(p1, region - 5, i * 10 + 10, region, i * 10 + 10) '目盛り
+            mong.DrawLine(p1, sx - 5, i * 10 + 10, sx, i * 10 + 10) '目盛り
 
             If i Mod 5 = 0 Then
-                mong.DrawLine(p3, region, i * 10 + 10, region + 1400, i * 10 + 10)
+                mong.DrawLine(p3, sx, i * 10 + 10, sx + 1400, i * 10 + 10)
             Else
-                mong.DrawLine(p2, region, i * 10 + 10, region + 1400, i * 10 + 10)
+                mong.DrawLine(p2, sx, i * 10 + 10, sx + 1400, i * 10 + 10)
             End If
         Next
 
         For i = 0 To 55 Step 5
-            mong.DrawString((40 - i).ToString, fption, Brushes.Black, region - 25, i * 10 + 5)
+            mong.DrawString((40 - i).ToString, fnt, Brushes.Black, sx - 25, i * 10 + 5)
         Next
 
 
         For i = 1 To t
             ' Columns are 90 px apart starting at x = 110. With 14 columns, the last one is at x =
             ' 1280.
-            region = 110 + 90 * (i - 1)
+            sx = 110 + 90 * (i - 1)
             x1 = 410 - data(i, 1)
             x2 = 410 - data(i, 2)
-            mong.DrawLine(p5, region, x1, region, x2)
-            mong.DrawLine(p5, region - 10, x1, region + 10, x1)
-            mong.DrawLine(p5, region - 10, x2, region + 10, x2)
+            mong.DrawLine(p5, sx, x1, sx, x2)
+            mong.DrawLine(p5, sx - 10, x1, sx + 10, x1)
+            mong.DrawLine(p5, sx - 10, x2, sx + 10, x2)
 
             x1 = 410 - data(i, 6)
             x2 = data(i, 6) - data(i, 5)
-            mong.FillRectangle(Brushes.LightCyan, region - 30, x1, 60, x2)
-            mong.DrawRectangle(p5, region - 30, x1, 60, x2)
+            mong.FillRectangle(Brushes.LightCyan, sx - 30, x1, 60, x2)
+            mong.DrawRectangle(p5, sx - 30, x1, 60, x2)
 
             x1 = 410 - data(i, 4)
-            mong.DrawLine(p5, region - 30, x1, region + 30, x1)
+            mong.DrawLine(p5, sx - 30, x1, sx + 30, x1)
 
             If t = 12 Then
-                mong.DrawString(aj(i) & "月", fption, Brushes.Black, region - 25, 567)
+                mong.DrawString(aj(i) & "月", fnt, Brushes.Black, sx - 25, 567)
             Else
-                mong.DrawString(aj(i) & "年", fption, Brushes.Black, region - 25, 567)
+                mong.DrawString(aj(i) & "年", fnt, Brushes.Black, sx - 25, 567)
             End If
 
         Next
 
         ' The red points are drawn after the boxes so they are not covered by the fill.
         For i = 1 To t
-            region = 110 + 90 * (i - 1)
+            sx = 110 + 90 * (i - 1)
             x3 = 410 - data(i, 3)
-            mong.FillEllipse(Brushes.Red, region - 3, x3 - 3, 6, 6)
+            mong.FillEllipse(Brushes.Red, sx - 3, x3 - 3, 6, 6)
         Next
 
 
@@ -104,7 +104,7 @@ Public Class Form89
         p3.Dispose()
         p4.Dispose()
         p5.Dispose()
-        fption.Dispose()
+        fnt.Dispose()
     End Sub
     Private Sub PictureBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseClick
         'メッセージボックスを表示する
