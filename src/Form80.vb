@@ -39,7 +39,7 @@ Public Class Form80
             mong.DrawString("(" & n.ToString & ")", fnt, Brushes.Black, x, y)
             mong.DrawString(moji, fnt, Brushes.Black, x + 60, y)
         Next
-        PictureBox1.Image = (monimg)
+        PictureBox1.Image = monimg
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -60,7 +60,7 @@ Public Class Form80
             moji = (5 / keta(n) / 10).ToString
             mong.DrawString(moji & "以下", fnt, Brushes.Black, x + 300, y)
         Next
-        PictureBox1.Image = (monimg)
+        PictureBox1.Image = monimg
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click

@@ -72,7 +72,7 @@ Public Class Form82
             mong.DrawString(moji & "以下", fnt, Brushes.Black, mojix + 300 * ren, y)
         Next
 
-        PictureBox1.Image = (monimg)
+        PictureBox1.Image = monimg
     End Sub
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
 

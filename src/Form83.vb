@@ -64,7 +64,7 @@ Public Class Form83
             mong.DrawString(moji, fnt, Brushes.Black, x + 60, y)
             mong.DrawString("(" & yuko(n).ToString & "桁)", fnt, Brushes.Black, x + 200, y)
         Next
-        PictureBox1.Image = (monimg)
+        PictureBox1.Image = monimg
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -97,7 +97,7 @@ Public Class Form83
             sen = (seikei / s).ToString("F" & (yuko(n) - 1)).Length * 10 + 52
             mong.DrawString(beki.ToString, fnts, Brushes.Black, x + sen, y)
         Next
-        PictureBox1.Image = (monimg)
+        PictureBox1.Image = monimg
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
