@@ -6,10 +6,8 @@ Imports System.Drawing.Printing
 ''' </summary>
 Public Class Form78
 
-    Private memoryImage As Bitmap
-
     ''' <summary>
-    ''' The orientation flips the printer's default. Printing runs only if both the printer dialog
+    ''' The page is printed landscape. Printing runs only if both the printer dialog
     ''' and the page setup dialog return OK.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

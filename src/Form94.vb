@@ -1,6 +1,4 @@
 Public Class Form94
-    Dim img As New Bitmap(1300, 1935)
-    Dim g As Graphics = Graphics.FromImage(img)
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         Dim pd As New Printing.PrintDocument

@@ -1,7 +1,6 @@
 Imports System.Drawing.Imaging
 Imports System.Drawing.Printing
 Public Class Form95
-    Dim memoryImage As Bitmap
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         Dim pd As New Printing.PrintDocument
