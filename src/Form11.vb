@@ -103,7 +103,6 @@ Public Class Form11
     End Sub
 
     Sub gyou2(ByVal xx As Integer, ByVal yy As Integer, ByVal st As String, ByVal su As Integer)
-        Dim hk As Integer
         Dim dx, dxs, gyo, kk, ks, ksp, ky, kz, k6, ky2, kx, kr As Integer
         Dim kt1, kt2 As String
         Dim img3 As New Bitmap(50, 100)
@@ -425,7 +424,6 @@ Public Class Form11
                     st = st & " "
                     st = st.Remove(0, 1)
                 End If
-                hk = dx
                 dxs = 0
                 yy = yy + gyo
                 dx = 0
@@ -718,7 +716,7 @@ Public Class Form11
         Label17.Show()
         Label17.Text = "昇順    " & st
 
-        Dim mx, mn, hani, gokei, datot, total As Integer
+        Dim mx, mn, gokei, datot, total As Integer
         Dim hyou, hyoka, hyouk As Single
         Dim s1, s2, s3 As String
         mx = jha(testlabel.Length - 1)
@@ -730,7 +728,6 @@ Public Class Form11
                 Exit For
             End If
         Next i
-        hani = mx - mn
         ' num is recomputed from the label count and equals the number of students.
         num = testlabel.Length - 1
         dototal = num
@@ -1039,7 +1036,7 @@ Public Class Form11
         Next
         st = st.Substring(1)
 
-        Dim mx, mn, hani As Integer
+        Dim mx, mn As Integer
         Dim gokei As Integer
         Dim total As Integer
         Dim hyou, hyoka, hyouk As Single
@@ -1050,7 +1047,6 @@ Public Class Form11
                 Exit For
             End If
         Next i
-        hani = mx - mn
         num = testlabel.Length - 1
         dototal = num
         gokei = 0
