@@ -255,11 +255,11 @@ Public Class Form11
                 ElseIf kt2 = "1" Then
                     g.DrawString(kt1, fnt, Brushes.Black, xx + dx, yy)
                     dx = dx + kt1.Length * 15
-                    dxs = dxs + kt1.ToString.Length
-                ElseIf kt1.ToString.Length < kt2.ToString.Length Then
+                    dxs = dxs + kt1.Length
+                ElseIf kt1.Length < kt2.Length Then
                     ' The shorter part is centred by 7 px for each character of difference in
                     ' length.
-                    ks = (kt2.ToString.Length - kt1.ToString.Length) * 7
+                    ks = (kt2.Length - kt1.Length) * 7
                     ky = xx + dx + 5
                     kz = 0
                     k6 = 0
@@ -323,12 +323,12 @@ Public Class Form11
                         End If
                     Next i
                     ' The bar length follows the denominator at 13 px per character.
-                    ksp = kt2.ToString.Length * 13 + 5
+                    ksp = kt2.Length * 13 + 5
                     g.DrawLine(pen1b, xx + dx + 5, 25 + yy - 12, xx + dx + ksp + 13, 25 + yy - 12)
                     dx = dx + ksp + 7 + 5
-                    dxs = dxs + kt2.ToString.Length + 1
+                    dxs = dxs + kt2.Length + 1
                 Else
-                    ks = (kt1.ToString.Length - kt2.ToString.Length) * 7
+                    ks = (kt1.Length - kt2.Length) * 7
                     ky = xx + dx + 5
                     kz = 0
                     k6 = 0
@@ -394,10 +394,10 @@ Public Class Form11
                     Next i
                     ' Here the bar length follows the numerator at 14 px per character, plus the
                     ' space taken by a root.
-                    ksp = kt1.ToString.Length * 14 + 5
+                    ksp = kt1.Length * 14 + 5
                     g.DrawLine(pen1b, xx + dx + 5, 25 + yy - 12, xx + dx + ksp + 7 + kz, 25 + yy - 12)
                     dx = dx + ksp + 7 + 5 + kz - 5
-                    dxs = dxs + kt1.ToString.Length + 1
+                    dxs = dxs + kt1.Length + 1
                 End If
             Else
                 g.DrawString(Strings.Left(st, 1), fnt, Brushes.Black, xx + dx, yy)
@@ -799,7 +799,7 @@ Public Class Form11
         End If
         If num >= 20 Then
             gi.DrawString("最頻値は度数が最も多いところだから", fntmg, Brushes.Black, 10, 195)
-            gi.DrawString("最頻値は　" & s1.ToString, fntmg, Brushes.Red, 240, 220)
+            gi.DrawString("最頻値は　" & s1, fntmg, Brushes.Red, 240, 220)
         End If
         If num >= 30 Then
             gi.DrawString("度数合計を4でわると余りが　" & (num Mod 4).ToString & "だから", fntmg, Brushes.Black, 10, 250)
@@ -1150,7 +1150,7 @@ Public Class Form11
         gyou2(950, 500 + haisen, "答え　中央値 " & hyou.ToString, 45)
         If num >= 20 Then
             gyou2(130, 550 + haisen, "最頻値 最頻値は度数が最も多いところだから", 46)
-            gyou2(950, 550 + haisen, "答え　最頻値 " & sr3.ToString, 46)
+            gyou2(950, 550 + haisen, "答え　最頻値 " & sr3, 46)
         End If
         If num >= 30 Then
             gyou2(230, 600 + haisen, "度数合計を4でわると余りが" & (num Mod 4).ToString & "だから", 46)
