@@ -735,7 +735,6 @@ Public Class Form11
         For i = 1 To num
             gokei = gokei + kdata(i)
         Next i
-        total = gokei * 10
         If num Mod 2 = 0 Then
             ' jha is 1-based and sorted, so for an even count the median is the mean of positions
             ' num/2 and num/2+1. With num 40 that is jha(20) and jha(21). hyou is a Single, so a
@@ -1053,7 +1052,6 @@ Public Class Form11
         For i As Integer = 1 To num
             gokei = gokei + kdata(i)
         Next i
-        total = gokei * 10
         If num Mod 2 = 0 Then
             hyou = (jha(num / 2) + jha(num / 2 + 1)) / 2
         Else
