@@ -117,7 +117,7 @@ Public Class Form21
     Public Sub gyou2(xx As Integer, yy As Integer, st As String, su As Integer)
 
 
-        Dim k, hk, siki As Integer
+        Dim hk, siki As Integer
 
         Dim yama, lab, sum As Integer
         Dim hata1, hata2 As String
@@ -660,7 +660,7 @@ Public Class Form21
         Dim a5(4) As Integer
 
         Dim msum As Integer
-        Dim kaisi, baisuu, kaisuu, kaisi2, hindo As Integer
+        Dim kaisi, baisuu, kaisuu, kaisi2 As Integer
         Dim lab, sum As Integer
 
         baisuu = 2
@@ -834,7 +834,7 @@ Public Class Form21
     ''' Width-3 counterpart of dosubun2: start 6, with the table at x 30.
     ''' </summary>
     Sub dosubun3()
-        Dim kaisi, baisuu, kaisuu, kaisi2, hindo As Integer
+        Dim kaisi, baisuu, kaisuu As Integer
         Dim lab, sum As Integer
 
         baisuu = 3
@@ -1054,7 +1054,7 @@ Public Class Form21
     ''' 370 + 110 + 40.
     ''' </summary>
     Sub sourui2(kaisi As Integer, haba As Integer, syokix As Integer)
-        Dim baisuu, kaisuu, kaisi2 As Integer
+        Dim baisuu, kaisuu As Integer
         Dim lab As Integer
 
         baisuu = haba
@@ -1258,7 +1258,6 @@ Public Class Form21
         For i = 1 To num
             Syoji(i, data(i).ToString)
         Next i
-        Dim st As String
         Dim ka_s, ka_h As Integer
 
         Integer.TryParse(ComboBox1.Text, ka_s)
@@ -1309,8 +1308,6 @@ Public Class Form21
         For i = 1 To num
             Syoji(i, data(i).ToString)
         Next i
-        Dim kaisiti, haba As Integer
-        Dim st As String
         Dim ka_s, ka_h As Integer
 
         Integer.TryParse(ComboBox1.Text, ka_s)
@@ -1350,8 +1347,6 @@ Public Class Form21
     ''' </summary>
     Sub Syoji(su As Integer, at As String)
 
-        Dim bi As Brush
-        Dim x, y As Integer
 
         Select Case su
             ' 0 To 20 includes 20, so each row holds columns 1 to 20 and su = 21 starts the next
@@ -1407,12 +1402,6 @@ Public Class Form21
     ''' </summary>
     Sub Ruiseki(xx As Integer, yy As Integer, kaisi As Integer, haba As Integer, kotapri As Boolean)
         Dim st, infi, suplu As String
-        Dim labf, labs As Label
-        Dim anime As Bitmap
-        Dim g9 As Graphics
-        Dim sp As Point
-        Dim sz As Size
-        Dim siki As Integer
         Dim hen(20) As Integer
         Dim onedit As Boolean
 
@@ -1430,9 +1419,9 @@ Public Class Form21
 
         gyou2(70, yy, st, 44)
 
-        Dim kai, baisuu, kaisuu, kaisi2, hindo As Integer
+        Dim kai, baisuu, kaisuu, kaisi2 As Integer
         Dim ruica(20) As Integer
-        Dim sum, sum2, i, j, hous, maxn, bai, kijyun, kohi, konhi, suta, otatot As Integer
+        Dim sum, sum2, i, j, hous, maxn, bai, kijyun, suta, otatot As Integer
         baisuu = haba
         kaisuu = kmax - kaisi
         kaisuu = kaisuu / baisuu + 2
@@ -1587,12 +1576,6 @@ Public Class Form21
     ''' </summary>
     Sub Dosugraph(xx As Integer, yy As Integer, kaisi As Integer, haba As Integer, kotapri As Boolean, allkota As Boolean)
         Dim st, infi, suplu As String
-        Dim labf, labs As Label
-        Dim anime As Bitmap
-        Dim g9 As Graphics
-        Dim sp As Point
-        Dim sz As Size
-        Dim siki As Integer
         Dim hen(20) As Integer
 
         If RadioButton1.Checked = True Then
@@ -1607,11 +1590,11 @@ Public Class Form21
 
         gyou2(70, yy, st, 44)
 
-        Dim kai, baisuu, kaisuu, kaisi2, hindo As Integer
+        Dim kai, baisuu, kaisuu, kaisi2 As Integer
         ' There are 21 fixed slots, so kaisuu must not exceed 20. Index 0 is never counted, which
         ' keeps the i = 0 bar at zero height.
         Dim ruica(20) As Integer
-        Dim sum, sum2, j, hous, maxn, bai, kijyun As Integer
+        Dim sum, j, hous, maxn, bai, kijyun As Integer
         baisuu = haba
         kaisuu = kmax - kaisi
         ' VB rounds the Double quotient to the nearest Integer, with ties going to the even value.
@@ -1750,8 +1733,6 @@ Public Class Form21
         For i = 1 To num
             Syoji(i, data(i).ToString)
         Next i
-        Dim kaisiti, haba As Integer
-        Dim st As String
         Dim ka_s, ka_h As Integer
 
         Integer.TryParse(ComboBox1.Text, ka_s)
@@ -1794,8 +1775,6 @@ Public Class Form21
         For i = 1 To num
             Syoji(i, data(i).ToString)
         Next i
-        Dim kaisiti, haba As Integer
-        Dim st As String
         Dim ka_s, ka_h As Integer
 
         Integer.TryParse(ComboBox1.Text, ka_s)
@@ -1837,7 +1816,6 @@ Public Class Form21
         For i = 1 To num
             Syoji(i, data(i).ToString)
         Next i
-        Dim st As String
         Dim ka_s, ka_h As Integer
 
         Integer.TryParse(ComboBox1.Text, ka_s)
@@ -1880,8 +1858,6 @@ Public Class Form21
         For i = 1 To num
             Syoji(i, data(i).ToString)
         Next i
-        Dim kaisiti, haba As Integer
-        Dim st As String
         Dim ka_s, ka_h As Integer
 
         Integer.TryParse(ComboBox1.Text, ka_s)
@@ -1917,7 +1893,7 @@ Public Class Form21
     ''' start 6 and width 3.
     ''' </summary>
     Sub sourui3(kaisi As Integer, haba As Integer, syokix As Integer)
-        Dim baisuu, kaisuu, kaisi2 As Integer
+        Dim baisuu, kaisuu As Integer
         Dim lab As Integer
 
         baisuu = haba
