@@ -305,7 +305,7 @@ Public Class Form21
                         iti5 = 0
                         msum = 0
                         sum = 0
-                        For p = 0 To hata1.Length - 1 Step 1
+                        For p = 0 To hata1.Length - 1
                             If hata1.Substring(p, 1) = "√" Then
                                 g.DrawString("√", fnt, Brushes.Black, iti3 + hch, yy - 12)
                                 iti4 = iti3 + 15 + 5
@@ -339,7 +339,7 @@ Public Class Form21
                             g.DrawLine(pen1b, yama + hch, yy - 11, yama + hch + (15 * lab) - 7, yy - 11)
                         End If
 
-                        For q = 0 To hata2.Length - 1 Step 1
+                        For q = 0 To hata2.Length - 1
 
                             If hata2.Substring(q, 1) >= "a" And hata2.Substring(q, 1) <= "z" Then
                                 g.DrawString(hata2.Substring(q, 1), fntcc, Brushes.Black, xx + hinyo + 5 + (15 * q), 23 + yy - 12 - 5 + 2)
@@ -383,7 +383,7 @@ Public Class Form21
                         iti5 = 0
                         msum = 0
                         sum = 0
-                        For p = 0 To hata1.Length - 1 Step 1
+                        For p = 0 To hata1.Length - 1
                             If hata1.Substring(p, 1) = "√" Then
                                 g.DrawString("√", fnt, Brushes.Black, iti3, yy - 12)
                                 iti4 = iti3 + 15 + 5
@@ -422,7 +422,7 @@ Public Class Form21
                             End If
                         End If
 
-                        For q = 0 To hata2.Length - 1 Step 1
+                        For q = 0 To hata2.Length - 1
 
                             If hata2.Substring(q, 1) >= "a" And hata2.Substring(q, 1) <= "z" Then
                                 g.DrawString(hata2.Substring(q, 1), fntcc, Brushes.Black, xx + hinyo + 5 + hch + msum + (15 * q), 23 + yy - 12 - 5 + 2)
