@@ -293,12 +293,12 @@ Public Class Form21
                 ElseIf hata2 = "1" Then
                     g.DrawString(hata1, fnt, Brushes.Black, xx + hinyo, yy)
                     hinyo = hinyo + hata1.Length * 15
-                    kabu = kabu + hata1.ToString.Length
+                    kabu = kabu + hata1.Length
                 Else
-                    If hata1.ToString.Length < hata2.ToString.Length Then
+                    If hata1.Length < hata2.Length Then
                         ' hch centres the shorter numerator over the denominator, at 7 px per
                         ' character of length difference. Example: 1 over 12 gives hch = 7.
-                        hch = (hata2.ToString.Length - hata1.ToString.Length) * 7
+                        hch = (hata2.Length - hata1.Length) * 7
                         iti3 = xx + hinyo + 5
                         c = 0
                         iti4 = 0
@@ -368,15 +368,15 @@ Public Class Form21
 
 
                         ' The bar length comes from the denominator: 13 px per character plus 5.
-                        siki = (hata2.ToString.Length * 13) + 5
+                        siki = (hata2.Length * 13) + 5
                         g.DrawLine(pen1b, xx + hinyo + 5, 25 + yy - 12, xx + hinyo + siki + 13, 25 + yy - 12)
 
                         hinyo = hinyo + siki + 7 + 5
-                        kabu = kabu + hata2.ToString.Length + 1
+                        kabu = kabu + hata2.Length + 1
                     Else
                         ' When the numerator is at least as long, the denominator shifts right by
                         ' hch, plus msum = 2 when the numerator contains √.
-                        hch = (hata1.ToString.Length - hata2.ToString.Length) * 7
+                        hch = (hata1.Length - hata2.Length) * 7
                         iti3 = xx + hinyo + 5
                         c = 0
                         iti4 = 0
@@ -449,11 +449,11 @@ Public Class Form21
                         ' The bar is sized from the numerator length at 14 px per character and
                         ' widened by c = 6 when the numerator contains √. hinyo advances by the
                         ' same width.
-                        siki = (hata1.ToString.Length * 14) + 5
+                        siki = (hata1.Length * 14) + 5
                         g.DrawLine(pen1b, xx + hinyo + 5, 25 + yy - 12, xx + hinyo + siki + 7 + c, 25 + yy - 12)
 
                         hinyo = hinyo + siki + 7 + 5 + c - 5
-                        kabu = kabu + hata1.ToString.Length + 1
+                        kabu = kabu + hata1.Length + 1
                     End If
                 End If
             Else
