@@ -117,7 +117,7 @@ Public Class Form21
     Public Sub gyou2(xx As Integer, yy As Integer, st As String, su As Integer)
 
 
-        Dim hk, siki As Integer
+        Dim siki As Integer
 
         Dim yama, lab, sum As Integer
         Dim hata1, hata2 As String
@@ -484,7 +484,6 @@ Public Class Form21
                     st = st & " "
                     st = st.Remove(0, 1)
                 End If
-                hk = hinyo
                 kabu = 0
                 yy = yy + zyo
                 hinyo = 0
@@ -1402,7 +1401,6 @@ Public Class Form21
     ''' </summary>
     Sub Ruiseki(xx As Integer, yy As Integer, kaisi As Integer, haba As Integer, kotapri As Boolean)
         Dim st, infi, suplu As String
-        Dim hen(20) As Integer
         Dim onedit As Boolean
 
         onedit = False
@@ -1419,13 +1417,12 @@ Public Class Form21
 
         gyou2(70, yy, st, 44)
 
-        Dim kai, baisuu, kaisuu, kaisi2 As Integer
+        Dim kai, baisuu, kaisuu As Integer
         Dim ruica(20) As Integer
         Dim sum, sum2, i, j, hous, maxn, bai, kijyun, suta, otatot As Integer
         baisuu = haba
         kaisuu = kmax - kaisi
         kaisuu = kaisuu / baisuu + 2
-        kaisi2 = 420
         For i = 1 To kaisuu
             ruica(i) = 0
         Next
@@ -1576,7 +1573,6 @@ Public Class Form21
     ''' </summary>
     Sub Dosugraph(xx As Integer, yy As Integer, kaisi As Integer, haba As Integer, kotapri As Boolean, allkota As Boolean)
         Dim st, infi, suplu As String
-        Dim hen(20) As Integer
 
         If RadioButton1.Checked = True Then
             kotapri = True
@@ -1590,7 +1586,7 @@ Public Class Form21
 
         gyou2(70, yy, st, 44)
 
-        Dim kai, baisuu, kaisuu, kaisi2 As Integer
+        Dim kai, baisuu, kaisuu As Integer
         ' There are 21 fixed slots, so kaisuu must not exceed 20. Index 0 is never counted, which
         ' keeps the i = 0 bar at zero height.
         Dim ruica(20) As Integer
@@ -1603,7 +1599,6 @@ Public Class Form21
         ' 6, width 3 gives 24 / 3 + 2 = 10. Class 9 covers 30 to 33 and holds 30, and class 10 (33
         ' to 36) is empty.
         kaisuu = kaisuu / baisuu + 2
-        kaisi2 = 420
         For i = 1 To kaisuu
             ruica(i) = 0
         Next
