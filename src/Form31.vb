@@ -524,14 +524,14 @@ Public Class Form31
     Public Sub yobi()
         Dim reader As System.IO.StreamReader = Nothing
         ' The path is resolved against the current working directory, not the executable's folder.
-        Dim reader_binName As String = System.IO.Path.GetFullPath(".\data\")
+        Dim filename As String = System.IO.Path.GetFullPath(".\data\")
         Dim i As Integer
-        reader_binName += "TEST4.txt"
+        filename += "TEST4.txt"
         '読み込み
         Try
             ' Only the first line is read. It holds title, count, unit and then the values, all
             ' comma-separated.
-            reader = New System.IO.StreamReader(reader_binName, System.Text.Encoding.GetEncoding("utf-8"))
+            reader = New System.IO.StreamReader(filename, System.Text.Encoding.GetEncoding("utf-8"))
             Dim line As String
             line = reader.ReadLine
             Dim h = line.Split(","c)
