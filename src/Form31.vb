@@ -144,7 +144,7 @@ Public Class Form31
     Public Sub gyou2(xx As Integer, yy As Integer, st As String, su As Integer)
         ' x is the pen offset in pixels from xx. rx is the line length in half-width units, where
         ' full-width characters count 2. su is the line width in full-width characters.
-        Dim x, rx, nagasa, i, xxx, gy, sight, lastx, sl As Integer
+        Dim x, rx, nagasa, i, xxx, gy, sight, sl As Integer
         Dim ima As Boolean
         Dim joug, jous, sr, bl As String
         Dim img0 As New Bitmap(50, 100)
@@ -510,7 +510,6 @@ Public Class Form31
                     st = st & " "
                     st = st.Remove(0, 1)
                 End If
-                lastx = x
                 rx = 0
                 yy += gy
                 x = 0
@@ -966,11 +965,10 @@ Public Class Form31
         '初期配列定数
         Dim dosu() As Integer
         ' The graphs read dosu(kai + 1), so dosu is sized to kai + 1 once kai is known.
-        Dim kai, gxmax, sx, gyy As Integer
+        Dim kai, gxmax, sx As Integer
         kai = kmax - kaisi
         kai = kai / haba + 2
         ReDim dosu(kai + 1)
-        gyy = 420
 
         Dim tmp1, tmp2, tmp3, tmp4 As Integer
         Dim kage2, bunsi As Single
