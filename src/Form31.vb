@@ -1021,7 +1021,7 @@ Public Class Form31
             g.DrawString("仮平均差×度数", fnt16, Brushes.Black, 935 + dtx, 8 + dty)
             g.DrawString("仮平均 " & kage2.ToString(), fnt16, Brushes.Black, 850 + dtx, 95 + dty + 40 * (kai - 1))
         End If
-        tmp1 = 0 : bunsi = 0 : tmp2 = 0
+        bunsi = 0 : tmp2 = 0
         ' Rows cover classes 1 to kai - 1 through dosu(i2 + 1). The total printed below is
         ' ruisekimax, which also counts class kai.
         For i2 = 0 To kai - 2
@@ -1047,7 +1047,6 @@ Public Class Form31
                 ' 100 gives 0.1 which prints "0.10", 7 of 100 prints "0.07", and 1 of 3 prints
                 ' "0.333".
                 kage = dosu(i2 + 1) * 1000 / ruisekimax
-                tmp1 = tmp1 + kage
                 If (kage / 1000).ToString().Length = 1 Then
                     g.DrawString((kage / 1000).ToString() & ".00", fnt, Brushes.Black, dtx + 255, 60 + dty + 40 * i2)
                 Else
@@ -1253,7 +1252,6 @@ Public Class Form31
         ' segment's end point.
         For i2 = 0 To kai
             tmp2 = tmp2 + dosu(i2)
-            tmp1 = 0
             tmp1 = tmp2 + dosu(i2 + 1)
             g.DrawLine(pen2, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty - 400, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty + 2)
             If kotapri = True Then
