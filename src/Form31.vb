@@ -970,11 +970,11 @@ Public Class Form31
         kai = kai / haba + 2
         ReDim dosu(kai + 1)
 
-        Dim tmp1, tmp2, tmp3, tmp4 As Integer
+        Dim tmp1, tmp2 As Integer
         Dim kage2, bunsi As Single
         Dim ix, ruisekimax, rxmax, kage As Integer
         Dim gj, banngoh, banngoh1 As Integer
-        Dim j1, k1, l1, m1 As Integer
+        Dim sx1, sy1, sx2, sy2 As Integer
         '配列のための初期設定
 
         For i2 = 1 To kai
@@ -1175,12 +1175,12 @@ Public Class Form31
         For i2 = 0 To kai
             g.DrawLine(pen2, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty - 400, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty + 2)
             If kotapri = True Then
-                tmp1 = ix + i2 * gxmax + 5 + dtx + gxmax / 2
-                tmp2 = 450 - dosu(i2) * sx + dty
-                g.FillEllipse(Brushes.Black, tmp1 - 3, tmp2 - 3, 6, 6)
-                tmp3 = ix + (i2 + 1) * gxmax + 5 + dtx + gxmax / 2
-                tmp4 = 450 - dosu(i2 + 1) * sx + dty
-                g.DrawLine(pen2b, tmp1, tmp2, tmp3, tmp4)
+                sx1 = ix + i2 * gxmax + 5 + dtx + gxmax / 2
+                sy1 = 450 - dosu(i2) * sx + dty
+                g.FillEllipse(Brushes.Black, sx1 - 3, sy1 - 3, 6, 6)
+                sx2 = ix + (i2 + 1) * gxmax + 5 + dtx + gxmax / 2
+                sy2 = 450 - dosu(i2 + 1) * sx + dty
+                g.DrawLine(pen2b, sx1, sy1, sx2, sy2)
             End If
         Next
 
@@ -1208,12 +1208,12 @@ Public Class Form31
         For i2 = 0 To kai
             g.DrawLine(pen2, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty - 400, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty + 2)
             If kotapri = True Then
-                tmp1 = ix + i2 * gxmax + 5 + dtx + gxmax / 2
-                tmp2 = 450 - dosu(i2) * sx + dty
-                g.FillEllipse(Brushes.Black, tmp1 - 3, tmp2 - 3, 6, 6)
-                tmp3 = ix + (i2 + 1) * gxmax + 5 + dtx + gxmax / 2
-                tmp4 = 450 - dosu(i2 + 1) * sx + dty
-                g.DrawLine(pen2b, tmp1, tmp2, tmp3, tmp4)
+                sx1 = ix + i2 * gxmax + 5 + dtx + gxmax / 2
+                sy1 = 450 - dosu(i2) * sx + dty
+                g.FillEllipse(Brushes.Black, sx1 - 3, sy1 - 3, 6, 6)
+                sx2 = ix + (i2 + 1) * gxmax + 5 + dtx + gxmax / 2
+                sy2 = 450 - dosu(i2 + 1) * sx + dty
+                g.DrawLine(pen2b, sx1, sy1, sx2, sy2)
             End If
         Next
 
@@ -1255,12 +1255,12 @@ Public Class Form31
             tmp1 = tmp2 + dosu(i2 + 1)
             g.DrawLine(pen2, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty - 400, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty + 2)
             If kotapri = True Then
-                j1 = ix + i2 * gxmax + 5 + dtx + gxmax / 2
-                k1 = 450 - tmp2 * banngoh * 10 / ruisekimax + dty
-                g.FillEllipse(Brushes.Black, j1 - 3, k1 - 3, 6, 6)
-                l1 = ix + (i2 + 1) * gxmax + 5 + dtx + gxmax / 2
-                m1 = 450 - tmp1 * banngoh * 10 / ruisekimax + dty
-                g.DrawLine(pen2b, j1, k1, l1, m1)
+                sx1 = ix + i2 * gxmax + 5 + dtx + gxmax / 2
+                sy1 = 450 - tmp2 * banngoh * 10 / ruisekimax + dty
+                g.FillEllipse(Brushes.Black, sx1 - 3, sy1 - 3, 6, 6)
+                sx2 = ix + (i2 + 1) * gxmax + 5 + dtx + gxmax / 2
+                sy2 = 450 - tmp1 * banngoh * 10 / ruisekimax + dty
+                g.DrawLine(pen2b, sx1, sy1, sx2, sy2)
             End If
         Next
     End Sub
