@@ -970,7 +970,7 @@ Public Class Form31
         kai = kai / haba + 2
         ReDim dosu(kai + 1)
 
-        Dim tmp1, tmp2 As Integer
+        Dim ruiseki, ruisekitugi As Integer
         Dim kage2, bunsi As Single
         Dim ix, ruisekimax, rxmax, kage As Integer
         Dim gj, banngoh, banngoh1 As Integer
@@ -1021,7 +1021,7 @@ Public Class Form31
             g.DrawString("仮平均差×度数", fnt16, Brushes.Black, 935 + dtx, 8 + dty)
             g.DrawString("仮平均 " & kage2.ToString(), fnt16, Brushes.Black, 850 + dtx, 95 + dty + 40 * (kai - 1))
         End If
-        bunsi = 0 : tmp2 = 0
+        bunsi = 0 : ruiseki = 0
         ' Rows cover classes 1 to kai - 1 through dosu(i2 + 1). The total printed below is
         ' ruisekimax, which also counts class kai.
         For i2 = 0 To kai - 2
@@ -1057,18 +1057,18 @@ Public Class Form31
                     End If
                 End If
 
-                tmp2 = tmp2 + dosu(i2 + 1)
-                If tmp2.ToString().Length = 1 Then
-                    g.DrawString(tmp2.ToString(), fnt, Brushes.Black, dtx + 425, 60 + dty + 40 * i2)
-                ElseIf tmp2.ToString().Length = 2 Then
-                    g.DrawString(tmp2.ToString(), fnt, Brushes.Black, dtx + 420, 60 + dty + 40 * i2)
+                ruiseki = ruiseki + dosu(i2 + 1)
+                If ruiseki.ToString().Length = 1 Then
+                    g.DrawString(ruiseki.ToString(), fnt, Brushes.Black, dtx + 425, 60 + dty + 40 * i2)
+                ElseIf ruiseki.ToString().Length = 2 Then
+                    g.DrawString(ruiseki.ToString(), fnt, Brushes.Black, dtx + 420, 60 + dty + 40 * i2)
                 Else
-                    g.DrawString(tmp2.ToString(), fnt, Brushes.Black, dtx + 410, 60 + dty + 40 * i2)
+                    g.DrawString(ruiseki.ToString(), fnt, Brushes.Black, dtx + 410, 60 + dty + 40 * i2)
                 End If
 
                 ' Only whole values (0 or 1) are padded to two decimals; anything else prints as
                 ' computed.
-                kage = tmp2 * 1000 / ruisekimax
+                kage = ruiseki * 1000 / ruisekimax
                 If (kage / 1000).ToString().Length = 1 Then
                     g.DrawString((kage / 1000).ToString() & ".00", fnt, Brushes.Black, dtx + 575, 60 + dty + 40 * i2)
                 Else
@@ -1247,19 +1247,19 @@ Public Class Form31
         Next
         g.DrawString("0", fnt10, Brushes.Black, 36 + dtx, 445 + dty)
         g.DrawRectangle(pen1, 50 + dtx, 50 + dty, 500, 400)
-        tmp2 = 0
-        ' tmp2 is the running total through class i2, and tmp1 adds the next class for the
+        ruiseki = 0
+        ' ruiseki is the running total through class i2, and ruisekitugi adds the next class for the
         ' segment's end point.
         For i2 = 0 To kai
-            tmp2 = tmp2 + dosu(i2)
-            tmp1 = tmp2 + dosu(i2 + 1)
+            ruiseki = ruiseki + dosu(i2)
+            ruisekitugi = ruiseki + dosu(i2 + 1)
             g.DrawLine(pen2, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty - 400, ix + (i2 + 1) * gxmax + 5 + dtx, 450 + dty + 2)
             If kotapri = True Then
                 sx1 = ix + i2 * gxmax + 5 + dtx + gxmax / 2
-                sy1 = 450 - tmp2 * banngoh * 10 / ruisekimax + dty
+                sy1 = 450 - ruiseki * banngoh * 10 / ruisekimax + dty
                 g.FillEllipse(Brushes.Black, sx1 - 3, sy1 - 3, 6, 6)
                 sx2 = ix + (i2 + 1) * gxmax + 5 + dtx + gxmax / 2
-                sy2 = 450 - tmp1 * banngoh * 10 / ruisekimax + dty
+                sy2 = 450 - ruisekitugi * banngoh * 10 / ruisekimax + dty
                 g.DrawLine(pen2b, sx1, sy1, sx2, sy2)
             End If
         Next
