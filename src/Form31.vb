@@ -307,14 +307,14 @@ Public Class Form31
                 ElseIf sr = "1" Then
                     g.DrawString(jous, fnt, Brushes.Black, xx + x, yy)
                     x += jous.Length * 15
-                    rx += jous.ToString().Length
+                    rx += jous.Length
                 Else
                     ' The shorter numerator is centred by 7 px per character of length difference,
                     ' about half of a 14 to 15 px character step. For example, "1" over "12"
                     ' shifts by 7 px.
-                    If jous.ToString().Length < sr.ToString().Length Then
+                    If jous.Length < sr.Length Then
                         '分子が短い場合
-                        nagasa = (sr.ToString().Length - jous.ToString().Length) * 7
+                        nagasa = (sr.Length - jous.Length) * 7
                         xxx = xx + x + 5
                         x0 = 0
                         l0 = 0
@@ -392,13 +392,13 @@ Public Class Form31
                         Next
                         ' The bar spans the longer part, the denominator here, at 13 px per
                         ' character plus 5.
-                        sight = sr.ToString().Length * 13 + 5
+                        sight = sr.Length * 13 + 5
                         g.DrawLine(pen1b, xx + x + 5, 25 + yy - 12, xx + x + sight + 13, 25 + yy - 12)
                         x += sight + 7 + 5
-                        rx += sr.ToString().Length + 1
+                        rx += sr.Length + 1
                     Else
                         '分母が短い場合
-                        nagasa = (jous.ToString().Length - sr.ToString().Length) * 7
+                        nagasa = (jous.Length - sr.Length) * 7
                         xxx = xx + x + 5
                         x0 = 0
                         l0 = 0
@@ -477,10 +477,10 @@ Public Class Form31
                                 End If
                             End If
                         Next
-                        sight = jous.ToString().Length * 14 + 5
+                        sight = jous.Length * 14 + 5
                         g.DrawLine(pen1b, xx + x + 5, 25 + yy - 12, xx + x + sight + 7 + x0, 25 + yy - 12)
                         x += sight + 7 + 5 + x0 - 5
-                        rx += jous.ToString().Length + 1
+                        rx += jous.Length + 1
                     End If
                 End If
             Else
