@@ -1836,12 +1836,12 @@ Public Class Form31
         Me.BringToFront()
         Dim t As Integer
         ' The raw mean over all num values, shown next to the grouped means for comparison.
-        Dim bunbo, bunsi As Single
+        Dim heikin, bunsi As Single
         For t = 1 To num
             bunsi = bunsi + da(t)
         Next
-        bunbo = bunsi / num
-        Label4.Text = bunbo
+        heikin = bunsi / num
+        Label4.Text = heikin
         ' Labels are found by their designer names; a renamed Label makes the lookup return
         ' Nothing.
         For i = 4 To 16
