@@ -9,14 +9,14 @@ Public Class Form42
     ''' </summary>
     Private Sub Form42_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim num As Integer
-        Dim aa(105), ba(105), ca(105) As Single
+        Dim aa(105), ba(105) As Single
         Dim caa(105) As String
         num = Form41.num
         aa = Form41.da
 
         ' da holds indexes 0 to 105, so num must not exceed 105.
         Dim da(105) As Single
-        Dim max, kensa As Single
+        Dim max As Single
         Dim mm As Integer = 1
 
         For i = 1 To 105
