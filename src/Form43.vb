@@ -13,7 +13,7 @@ Public Class Form43
         Dim d As Integer
         Dim kmax As Single
         Dim tani As String
-        Dim ktn(30), aa(30) As Single
+        Dim aa(30) As Single
         akaisi = Form41.akaisi
         ahaba = Form41.ahaba
         kmax = Form41.kmax
@@ -24,7 +24,6 @@ Public Class Form43
         Dim mx As Integer = 0
         Dim ky, ky3 As Integer
         Dim k2 As Integer
-        Dim kk As Single
         ' Number of classes comes from the data span and class width. With akaisi = 10, ahaba = 5
         ' and kmax = 32, ky = 22, and 22 / 5 + 2 = 6.4 is stored as 6.
         ky = (kmax - akaisi)

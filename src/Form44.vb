@@ -7,15 +7,7 @@ Public Class Form44
         Dim adak(30) As Integer
         Dim tani As String
         Dim hl As Integer  '横の目盛り数
-        Dim vl As Integer  '縦の目盛り数
-        Dim men As Single
-        Dim men1 As Integer  '最大の面積
 
-        Dim num As Integer  '最大度数
-        Dim kk(30) As Single   '階級値
-        Dim ak As Integer
-        Dim aa(30) As Single   '度数
-        Dim ab(30) As Single
         akaisi = Form41.akaisi
         ahaba = Form41.ahaba
         hl = Form41.ak1
