@@ -706,12 +706,12 @@ Public Class Form41
         Button9.BackColor = Color.White
 
         For i = 1 To 15
-            mieta(i) = Me.Controls("Button" & CStr(i)).Visible
-            Me.Controls("Button" & CStr(i)).Hide()
+            mieta(i) = Me.Controls("Button" & i).Visible
+            Me.Controls("Button" & i).Hide()
         Next
         Call PrintForm(Me)
         For i = 1 To 15
-            Me.Controls("Button" & CStr(i)).Visible = mieta(i)
+            Me.Controls("Button" & i).Visible = mieta(i)
         Next
         Button13.Show()
         Label3.Show()
@@ -847,7 +847,7 @@ Public Class Form41
         '統計処理
         Dim i As Integer
         For i = 3 To 8
-            Me.Controls("Button" & CStr(i)).Show()
+            Me.Controls("Button" & i).Show()
         Next
         Form42.Close()
         Form42.Show()
@@ -995,23 +995,23 @@ Public Class Form41
         ' Buttons 9 to 16 and the five option groups appear only after a load. Button1 stays
         ' hidden until Button16 shows it again.
         For i = 9 To 16
-            Me.Controls("Button" & CStr(i)).Show()
+            Me.Controls("Button" & i).Show()
         Next
         Button1.Hide()
         For i = 1 To 5
-            Me.Controls("GroupBox" & CStr(i)).Show()
+            Me.Controls("GroupBox" & i).Show()
         Next
     End Sub
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Dim i As Integer
         If Button10.Text = "問題消去" Then
             For i = 4 To 11
-                Me.Controls("Label" & CStr(i)).Hide()
+                Me.Controls("Label" & i).Hide()
             Next
             Button10.Text = "問題表示"
         Else
             For i = 4 To 11
-                Me.Controls("Label" & CStr(i)).Show()
+                Me.Controls("Label" & i).Show()
             Next
             Button10.Text = "問題消去"
         End If
@@ -1821,10 +1821,10 @@ Public Class Form41
         ReDim da(105)
         Button1.Show()
         For tj = 2 To 15
-            Me.Controls("Button" & CStr(tj)).Hide()
+            Me.Controls("Button" & tj).Hide()
         Next
         For tj = 1 To 5
-            Me.Controls("GroupBox" & CStr(tj)).Hide()
+            Me.Controls("GroupBox" & tj).Hide()
         Next
 
     End Sub
@@ -1833,12 +1833,12 @@ Public Class Form41
         Dim i As Integer
         If Button11.Text = "括弧消去" Then
             For i = 12 To 19
-                Me.Controls("Label" & CStr(i)).Hide()
+                Me.Controls("Label" & i).Hide()
             Next
             Button11.Text = "括弧表示"
         Else
             For i = 12 To 19
-                Me.Controls("Label" & CStr(i)).Show()
+                Me.Controls("Label" & i).Show()
             Next
             Button11.Text = "括弧消去"
         End If
@@ -2482,10 +2482,10 @@ Public Class Form41
     Private Sub Form41_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim i As Integer
         For i = 2 To 16
-            Me.Controls("Button" & CStr(i)).Hide()
+            Me.Controls("Button" & i).Hide()
         Next
         For i = 1 To 5
-            Me.Controls("GroupBox" & CStr(i)).Hide()
+            Me.Controls("GroupBox" & i).Hide()
         Next
         Label1.Text = ""
         Label2.Text = ""
