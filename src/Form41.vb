@@ -142,7 +142,6 @@ Public Class Form41
     Public Sub gyou2(xx As Integer, yy As Integer, st As String, su As Integer)
         ' 記号を含む文字列を一文字ずつ描画する
         Dim dx As Integer
-        Dim syati As Integer
         Dim tyou As Integer
         Dim syou As Integer
         Dim lin As Integer
@@ -625,7 +624,6 @@ Public Class Form41
                     st = st + " "
                     st = st.Remove(0, 1)
                 End If
-                syati = dx
                 syou = 0
                 yy = yy + tyou
                 dx = 0
@@ -1023,7 +1021,6 @@ Public Class Form41
     ''' </summary>
     Sub Insatu(kpri0 As Boolean, kpri1 As Boolean, kpri2 As Boolean, kpri3 As Boolean, kpri4 As Boolean, kpri5 As Boolean)
         Dim adx, ady, nx1, n1 As Integer
-        Dim atumi As Boolean = True
         adx = 0
         ady = 0
         Dim t1 As String = "　下の表は，" + city + "の" + tosi + "年" + tuki + "月の" + taitol + "について，低い順に並べかえたものである。この表をもとに，次の問いに答えなさい。"
@@ -1054,7 +1051,6 @@ Public Class Form41
         Dim asai As Single
         Dim t2 As String
         Dim t3 As String
-        Dim t4 As String
         Dim t5 As Integer
         Dim t6 As String
         Dim t7 As String
@@ -1211,7 +1207,6 @@ Public Class Form41
         ' product sum of 245 over 30 readings gives 2450 / 30 = 81.67, stored as 82 and shown as
         ' 8.2.
         ii2 = Math.Round(ii2 / akt, MidpointRounding.AwayFromZero)
-        t4 = (ii2 / 10).ToString
 
 
         ii2 = 0
