@@ -35,7 +35,6 @@ Public Class Form41
     Dim data(105) As String
     Dim asort(105) As Single
     Dim asort2(105) As Single
-    Dim asortmoji(105) As String
     Public kai3label() As Label
     Public d3label() As Label
     Public k3label() As Label
@@ -2466,7 +2465,6 @@ Public Class Form41
         ' sets, so dosubun3 must run before sort. akt equals num when every reading falls inside a
         ' class.
         For i = 1 To akt
-            asortmoji(i) = asort(akt + 1 - i).ToString
             asort2(i) = asort(akt + 1 - i)
 
         Next
