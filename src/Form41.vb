@@ -383,14 +383,14 @@ Public Class Form41
                         g.DrawString(yy1, fnt, Brushes.Black, xx + dx, yy)
 
                         dx = dx + yy1.Length * 15
-                        syou = syou + yy1.ToString.Length
+                        syou = syou + yy1.Length
 
-                    ElseIf yy1.ToString.Length < yy2.ToString.Length Then
+                    ElseIf yy1.Length < yy2.Length Then
 
 
                         ' Centres the shorter part by shifting it 7 px per character of length
                         ' difference. With "1" over "12", the numerator moves 7 px right.
-                        k = (yy2.ToString.Length - yy1.ToString.Length) * 7
+                        k = (yy2.Length - yy1.Length) * 7
 
                         sx1 = xx + dx + 5
                         sh1 = 0
@@ -480,17 +480,17 @@ Public Class Form41
                         Next
                         ' The fraction bar is sized from the longer part, here the denominator: 13
                         ' px per character plus 5.
-                        yyy2 = yy2.ToString.Length * 13 + 5
+                        yyy2 = yy2.Length * 13 + 5
                         g.DrawLine(pen1b, xx + dx + 5, 25 + yy - 12, xx + dx + 5 + yyy2 + 8, 25 + yy - 12)
 
                         dx = dx + yyy2 + 7 + 5
-                        syou = syou + yy2.ToString.Length + 1
+                        syou = syou + yy2.Length + 1
 
 
                     Else
                         ' Mirror of the branch above, for a numerator at least as long as the
                         ' denominator. Here k shifts the denominator instead.
-                        k = (yy1.ToString.Length - yy2.ToString.Length) * 7
+                        k = (yy1.Length - yy2.Length) * 7
 
                         sx1 = xx + dx + 5
                         sh1 = 0
@@ -582,11 +582,11 @@ Public Class Form41
                             End If
 
                         Next
-                        yyy1 = yy1.ToString.Length * 14 + 5
+                        yyy1 = yy1.Length * 14 + 5
                         g.DrawLine(pen1b, xx + dx + 5, 25 + yy - 12, xx + dx + yyy1 + 7 + sh1, 25 + yy - 12)
 
                         dx = dx + yyy1 + 7 + 5 + sh1 - 5
-                        syou = syou + yy1.ToString.Length + 1
+                        syou = syou + yy1.Length + 1
                     End If
 
 
