@@ -1119,8 +1119,7 @@ Public Class Form41
         ' Puts reading bb in its cell. Days 1–10, 11–20, 21–30 and 31 sit at y offsets 53, 103,
         ' 153 and 203.
         For bb = 1 To num
-            ii2 = bb
-            Select Case ii2
+            Select Case bb
                 Case 1 To 10
                     nx1 = 53
                     n1 = bb
