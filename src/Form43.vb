@@ -33,7 +33,7 @@ Public Class Form43
         Dim i As Integer
         ' Index 0 is the header and ky3 + 1 is the total row, so each column needs ky3 + 2 labels.
         ReDim kailabel(ky3 + 1)
-        'Массив набора данных
+        'データセットの配列
         kailabel(0) = New System.Windows.Forms.Label()
         kailabel(0).Name = 0.ToString
         kailabel(0).Text = "階　級(" + tani + ")"
@@ -126,7 +126,7 @@ Public Class Form43
         Me.Controls.AddRange(kk3label)
 
 
-        'Массив набора данных
+        'データセットの配列
         ReDim kd3label(ky3 + 1)
         kd3label(0) = New System.Windows.Forms.Label()
         kd3label(0).Name = 0.ToString
