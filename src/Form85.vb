@@ -167,14 +167,14 @@ Public Class Form85
             msg1 = monmo1(i) & "×10"
             msg2 = monmo2(i) & "×10"
             sdis = msg1.Length * 10 + 22
-            siss = simo(i).ToString.Length * 5
+            siss = simo(i).Length * 5
             ' The extra 53 pixels cover the "≦a＜" drawn in front of msg2.
             sdis2 = msg2.Length * 10 + 22 + 53
             sbw = (i - 1) * 40 + 90
             mong.DrawString(msg1, fnt, Brushes.Black, sb, sbw)
-            mong.DrawString(simo(i).ToString, fnts, Brushes.Black, sb + sdis, sbw)
+            mong.DrawString(simo(i), fnts, Brushes.Black, sb + sdis, sbw)
             mong.DrawString("≦a＜" + msg2, fnt, Brushes.Black, sb + sdis + siss, sbw)
-            mong.DrawString(simo(i).ToString, fnts, Brushes.Black, sb + sdis + siss + sdis2, sbw)
+            mong.DrawString(simo(i), fnts, Brushes.Black, sb + sdis + siss + sdis2, sbw)
             ' The absolute error is half a unit of the last shown digit, 5×10^(sisu-keta-1).
             ' Example: 3.4×10^2 gives 5×10^0, which is shown as a plain "5".
             sis = -1 * keta(i) - 1 + sisu(i)

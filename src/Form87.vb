@@ -34,7 +34,6 @@ Public Class Form87
         mong.DrawString("(真の値をaとする)", fnt, Brushes.Black, 20 * p, 40 * p)
         For i = 1 To 10
             x = 40 * p
-            xm = 0
             mm = m(i) & "×10"
             y = (i - 1) * 40 * p + 90 * p
             xm = mm.Length * 10 * p + (r(i) + 16) * p
@@ -56,15 +55,15 @@ Public Class Form87
             ' Text width is estimated at 10*p per character in the large font and 5*p in the small
             ' font. For example, "1.25×10" has 7 characters, giving xm = (70+16)*2 = 172.
             xm = (tt.Length * 10 + 16) * p
-            n = mh(i).ToString.Length * 5 * p
+            n = mh(i).Length * 5 * p
             ' The extra 53 leaves room for the "≦a＜" drawn before the upper bound.
             er = (mm.Length * 10 + 16 + 53) * p
             y = ((i - 1) * 40 + 90) * p
             mong.DrawString("(" & i.ToString & ")", fnt, Brushes.Black, x - 80 * p, y + os)
             mong.DrawString(tt, fnt, Brushes.Black, x, y + os)
-            mong.DrawString(mh(i).ToString, fnts, Brushes.Black, x + xm, y + os)
+            mong.DrawString(mh(i), fnts, Brushes.Black, x + xm, y + os)
             mong.DrawString("≦a＜" & mm, fnt, Brushes.Black, x + xm + n, y + os)
-            mong.DrawString(mh(i).ToString, fnts, Brushes.Black, x + xm + n + er, y + os)
+            mong.DrawString(mh(i), fnts, Brushes.Black, x + xm + n + er, y + os)
             ' The exponent of the error bound is s - k - 1. For example, k=3 and s=2 give z=-2,
             ' which prints as 5×10 with a raised -2.
             z = -1 * k(i) - 1 + s(i)
