@@ -1262,8 +1262,7 @@ Public Class Form21
         Integer.TryParse(ComboBox1.Text, ka_s)
         ' TryParse leaves 0 for blank or non-numeric text, and FindStringExact returns -1 when the
         ' text matches no list entry, so such text or a value not offered, such as 4 as a start,
-        ' is refused. Exiting here leaves img partly
-        ' drawn and Form93 unchanged.
+        ' is refused. Exiting here leaves img partly drawn and Form93 unchanged.
         If ComboBox1.FindStringExact(ComboBox1.Text) = -1 Then                  '入力値が条件外の場合
             MessageBox.Show("入力値がありません。" & vbCr & vbCr & "コンボボックスから選んで下さい")
             Exit Sub

@@ -1248,8 +1248,8 @@ Public Class Form31
         g.DrawString("0", fnt10, Brushes.Black, 36 + dtx, 445 + dty)
         g.DrawRectangle(pen1, 50 + dtx, 50 + dty, 500, 400)
         ruiseki = 0
-        ' ruiseki is the running total through class i2, and ruisekitugi adds the next class for the
-        ' segment's end point.
+        ' ruiseki is the running total through class i2, and ruisekitugi adds the next class
+        ' for the segment's end point.
         For i2 = 0 To kai
             ruiseki = ruiseki + dosu(i2)
             ruisekitugi = ruiseki + dosu(i2 + 1)

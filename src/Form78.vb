@@ -7,8 +7,8 @@ Imports System.Drawing.Printing
 Public Class Form78
 
     ''' <summary>
-    ''' The page is printed landscape. Printing runs only if both the printer dialog
-    ''' and the page setup dialog return OK.
+    ''' The page is printed landscape. Printing runs only if both the printer dialog and the page
+    ''' setup dialog return OK.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' PrintDocumentオブジェクトの作成
